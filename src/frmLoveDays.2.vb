@@ -53,9 +53,9 @@ Partial Public Class frmLoveDays
 		' A year whose third character is "0" becomes a space and its last digit, so "1905" gives
 		' " 5" and "1985" gives "85".
 		If Mid(LTrim(frmTaldeRa.cboBirthYear.Text), 3, 1) = "0" Then
-			Days = " " & Right(frmTaldeRa.cboBirthYear.Text, 1)
+			Days = " " & Strings.Right(frmTaldeRa.cboBirthYear.Text, 1)
 		Else
-			Days = Right(frmTaldeRa.cboBirthYear.Text, 2)
+			Days = Strings.Right(frmTaldeRa.cboBirthYear.Text, 2)
 		End If
 		' Months and days 1–9 get a leading space in place of a zero, keeping the fields fixed
 		' width, as in " 3/ 7/85".

@@ -96,7 +96,7 @@ Partial Public Class frmLoveDays
         If FileStr.EndOfStream Then
             ' On 31 December the next day is in the next year's file, so the same line is used
             ' twice and no blending happens. Day and Month parse X as a date.
-            If Day(X) = 31 And Month(X) = 12 Then ' for interpolation.  Otherwise Error
+            If DateAndTime.Day(X) = 31 And Month(X) = 12 Then ' for interpolation.  Otherwise Error
                 ReadLine2 = ReadLine1
             Else
                 ' Reached when the date is missing, or when it matches the table's last line on a

@@ -70,16 +70,16 @@ Private Sub GetToday()
     ' Builds a zero-padded MM/DD/YY key that must match what FormatCheckDate returns for a
     ' record. For example, 5 March 2007 gives "03/05/07".
     If Month(dtDateFrom) < 10 Then
-        If Day(dtDateFrom) < 10 Then
-            CharDate = "0" & Month(dtDateFrom) & "/0" & Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
+        If DateAndTime.Day(dtDateFrom) < 10 Then
+            CharDate = "0" & Month(dtDateFrom) & "/0" & DateAndTime.Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
         Else
-            CharDate = "0" & Month(dtDateFrom) & "/" & Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
+            CharDate = "0" & Month(dtDateFrom) & "/" & DateAndTime.Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
         End If
     Else
-        If Day(dtDateFrom) < 10 Then
-            CharDate = Month(dtDateFrom) & "/0" & Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
+        If DateAndTime.Day(dtDateFrom) < 10 Then
+            CharDate = Month(dtDateFrom) & "/0" & DateAndTime.Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
         Else
-            CharDate = Month(dtDateFrom) & "/" & Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
+            CharDate = Month(dtDateFrom) & "/" & DateAndTime.Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
         End If
     End If
 

@@ -1,12 +1,6 @@
 Partial Public Class frmTaldeRa
 
     Inherits System.Windows.Forms.Form
-    Declare Auto Function SendMessage Lib "user32.dll" Alias "SendMessage" _
-(ByVal hWnd As IntPtr, ByVal msg As Integer, ByVal wParam As IntPtr,
-ByVal lParam As IntPtr) As IntPtr
-
-    Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
-
     Private Sub frmTaldeRa_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             ReleaseCapture()

@@ -82,20 +82,20 @@ Partial Public Class frmTaldeRa
         ' Builds CharDate as zero-padded MM/dd/yy to match what FormatCheckDate returns for
         ' the first 8 characters of a line; for example, 5 March 2017 gives "03/05/17".
         If Month(dtDateFrom) < 10 Then
-            If Day(dtDateFrom) < 10 Then
+            If DateAndTime.Day(dtDateFrom) < 10 Then
                 Me.CharDate = "0" & Month(dtDateFrom) & "/0" & _
-                Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
+                DateAndTime.Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
             Else
                 Me.CharDate = "0" & Month(dtDateFrom) & "/" & _
-                Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
+                DateAndTime.Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
             End If
         Else
-            If Day(dtDateFrom) < 10 Then
+            If DateAndTime.Day(dtDateFrom) < 10 Then
                 Me.CharDate = Month(dtDateFrom) & "/0" & _
-                Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
+                DateAndTime.Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
             Else
                 Me.CharDate = Month(dtDateFrom) & "/" & _
-                Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
+                DateAndTime.Day(dtDateFrom) & "/" & Strings.Right(CStr(Year(dtDateFrom)), 2)
             End If
         End If
         ' The file name is the four-digit year, e.g. "20" & "17" & ".N" gives "2017.N" in the

@@ -565,6 +565,10 @@ Partial Public Class frmTaldeRa
 	End Function
 
     Partial Friend Class ThreadExceptionHandler
+        ' Reports the exception as Main's handler does, and lets the program go on.
+        Public Sub Application_ThreadException(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
+            MessageBox.Show("Application_ThreadException" & vbNewLine & vbNewLine & e.Exception.ToString(), Application.ProductName)
+        End Sub
     End Class
 
 End Class

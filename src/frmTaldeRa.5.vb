@@ -122,7 +122,7 @@ Partial Public Class frmTaldeRa
         ' 31 December may be the last row. It has no next day in the same yearly file, so that row
         ' serves as both days.
         If objReader.EndOfStream Then
-            If Day(CDate(strDay)) = 31 And Month(CDate(strDay)) = 12 Then
+            If DateAndTime.Day(CDate(strDay)) = 31 And Month(CDate(strDay)) = 12 Then
                 strTextLine2 = strTextLine1
             Else
                 ' End stops the whole application at once.

@@ -199,7 +199,7 @@ Module modMideVo
 		' during the message loop reach it instead of the default dialog.
 		AddHandler Application.ThreadException, AddressOf Application_ThreadException
 
-		_mainForm = New frmTaldeRa()
+		_mainForm = frmTaldeRa
 		Call Application.Run(_mainForm)
 
 	End Sub

@@ -1,0 +1,5 @@
+''' <summary>
+''' Shows the interpreted transits of one day; frmLoveProgressions fills txtComment.
+''' </summary>
+Public Class frmComment
+End Class

@@ -1,0 +1,18 @@
+''' <summary>
+''' Modeless help window. Its callers set lblHeading, append to lblMsg, choose the link labels
+''' and call Show; closing disposes it, so the next topic starts empty.
+''' </summary>
+Public Class frmHelp
+
+    Private Sub lblUrl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUrl.Click, lblUrl2.Click
+        Process.Start("http://www.midevo.example")
+    End Sub
+
+    Private Sub lblUrl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUrl1.Click
+        Process.Start("http://www.vendor.example/lovedayshelp.html")
+    End Sub
+
+    Private Sub lblUrl3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUrl3.Click
+        Process.Start("http://www.starsite.example/relationships/how-to-get-your-ex-boyfriend-back.php")
+    End Sub
+End Class
