@@ -1,0 +1,15 @@
+<Collection("App")>
+Public Class MainWindowTests
+
+    <Fact>
+    Public Sub StartShowsTheSamplePairAndTheirReading()
+        App.Start()
+        App.UI(Sub()
+                   Dim f = Global.TaldeRa.My.MyProject.Forms.frmTaldeRa
+                   Assert.Equal("Barack Obama", f.cboName.Text)
+                   Assert.Equal("Michelle Obama", f.cboName2.Text)
+                   Assert.Matches("^\d+%$", f.lblNatalToNatal.Text)
+                   Assert.True(f.pnlLove.Width > 5 Or f.pnlLove2.Width > 5, "no love bar computed")
+               End Sub)
+    End Sub
+End Class
