@@ -17,9 +17,6 @@ Partial Class frmHelp
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ' lblMsg holds about 25 lines of 14 pixels. Each link label sits on a line the topic texts
-    ' leave blank for it: lblUrl on line 2, lblUrl2 and lblDaylightSavings on line 11, lblUrl3 on
-    ' line 21 and lblUrl1 on line 26.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.lblHeading = New System.Windows.Forms.Label
@@ -44,7 +41,7 @@ Partial Class frmHelp
         Me.lblMsg.Font = New System.Drawing.Font("Arial Unicode MS", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblMsg.Location = New System.Drawing.Point(12, 40)
         Me.lblMsg.Name = "lblMsg"
-        Me.lblMsg.Size = New System.Drawing.Size(700, 380)
+        Me.lblMsg.Size = New System.Drawing.Size(700, 400)
         '
         'lblUrl
         '
@@ -60,7 +57,7 @@ Partial Class frmHelp
         Me.lblUrl1.AutoSize = True
         Me.lblUrl1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblUrl1.ForeColor = System.Drawing.Color.Blue
-        Me.lblUrl1.Location = New System.Drawing.Point(12, 390)
+        Me.lblUrl1.Location = New System.Drawing.Point(12, 365)
         Me.lblUrl1.Name = "lblUrl1"
         Me.lblUrl1.Text = "www.vendor.example/lovedayshelp.html"
         '
@@ -78,7 +75,7 @@ Partial Class frmHelp
         Me.lblUrl3.AutoSize = True
         Me.lblUrl3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblUrl3.ForeColor = System.Drawing.Color.Blue
-        Me.lblUrl3.Location = New System.Drawing.Point(12, 320)
+        Me.lblUrl3.Location = New System.Drawing.Point(12, 300)
         Me.lblUrl3.Name = "lblUrl3"
         Me.lblUrl3.Text = "www.starsite.example/relationships"
         '
@@ -95,7 +92,7 @@ Partial Class frmHelp
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
-        Me.ClientSize = New System.Drawing.Size(724, 430)
+        Me.ClientSize = New System.Drawing.Size(724, 450)
         Me.Controls.Add(Me.lblUrl)
         Me.Controls.Add(Me.lblUrl1)
         Me.Controls.Add(Me.lblUrl2)

@@ -4,6 +4,16 @@
 ''' </summary>
 Public Class frmHelp
 
+    Private Sub frmHelp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Each link label sits on the line its topic's text leaves blank for it.
+        Dim lineHeight As Integer = TextRenderer.MeasureText("A", lblMsg.Font).Height
+        lblUrl.Top = lblMsg.Top + lineHeight
+        lblUrl2.Top = lblMsg.Top + 10 * lineHeight
+        lblDaylightSavings.Top = lblUrl2.Top
+        lblUrl3.Top = lblMsg.Top + 20 * lineHeight
+        lblUrl1.Top = lblMsg.Top + 25 * lineHeight
+    End Sub
+
     Private Sub lblUrl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUrl.Click, lblUrl2.Click
         Process.Start("http://www.midevo.example")
     End Sub
