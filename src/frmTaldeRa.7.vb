@@ -527,6 +527,9 @@ ErrorHandler:
     Private Sub frmTaldeRa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A ThreadException handler is added each time the form loads.
         Dim MyApp As New ThreadExceptionHandler()
+        ' It takes the place of Main's handler, as an added handler does under .NET; Mono would
+        ' run both, and Main's ends the program.
+        RemoveHandler Application.ThreadException, AddressOf modMideVo.Application_ThreadException
         AddHandler Application.ThreadException, AddressOf MyApp.Application_ThreadException
 
         ' The form is hidden with Opacity 0 while it is set up, and it is only shown at the end of

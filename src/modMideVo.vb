@@ -204,7 +204,7 @@ Module modMideVo
 
 	End Sub
 
-	Private Sub Application_ThreadException(sender As Object, e As ThreadExceptionEventArgs)
+	Friend Sub Application_ThreadException(sender As Object, e As ThreadExceptionEventArgs)
 		' Shows the full exception text, then shuts the application down rather than continuing in
 		' an unknown state.
 		MessageBox.Show("Application_ThreadException" & vbNewLine & vbNewLine & e.Exception.ToString(), Application.ProductName)

@@ -46,7 +46,7 @@ Public Class App
                Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
                AddHandler timer.Tick, Sub()
                                           For Each open As Form In Application.OpenForms
-                                              If TypeOf open Is F AndAlso open.Visible Then timer.Stop() : answer(CType(open, F)) : Exit For
+                                              If TypeOf open Is F AndAlso open.Visible AndAlso open IsNot MainForm Then timer.Stop() : answer(CType(open, F)) : Exit For
                                           Next
                                       End Sub
                timer.Start()
