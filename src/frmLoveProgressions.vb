@@ -503,7 +503,7 @@ L0:
                 Case "Mar"
                     ' The year is taken from frmLoveDays.cboYear. February gets 29 days only when
                     ' day 29 of month 2 in that year parses as a date.
-                    If IsDate("29-2-" & frmLoveDays.cboYear.Text) = True Then
+                    If IsDate("2-29-" & frmLoveDays.cboYear.Text) = True Then
                         intDay = intDay + 29
                     Else
                         intDay = intDay + 28
