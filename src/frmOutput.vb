@@ -402,8 +402,7 @@ Public Class frmOutput
         SaveFileDialog1.DefaultExt = "txt"
         SaveFileDialog1.Filter = "Text Files|*.txt"
         SaveFileDialog1.FilterIndex = 1
-        SaveFileDialog1.ShowDialog()
-        If SaveFileDialog1.FileName = "" Then
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
             Exit Sub
         Else
             ' Saves as Unicode plain text, so no rich-text formatting goes into the file; Modified

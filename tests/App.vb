@@ -39,14 +39,15 @@ Public Class App
 
     ''' <summary>
     ''' Runs a on the program's thread; when a form of type F opens modally meanwhile, answer is
-    ''' run on it, and it must close the form.
+    ''' run on it, and it must close the form. Forms open before a are left alone.
     ''' </summary>
     Public Shared Sub Answering(Of F As Form)(ByVal a As Action, ByVal answer As Action(Of F))
         UI(Sub()
+               Dim before As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
                Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
                AddHandler timer.Tick, Sub()
                                           For Each open As Form In Application.OpenForms
-                                              If TypeOf open Is F AndAlso open.Visible AndAlso open IsNot MainForm Then timer.Stop() : answer(CType(open, F)) : Exit For
+                                              If TypeOf open Is F AndAlso open.Visible AndAlso Not before.Contains(open) Then timer.Stop() : answer(CType(open, F)) : Exit For
                                           Next
                                       End Sub
                timer.Start()
