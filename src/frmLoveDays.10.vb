@@ -9,7 +9,7 @@ Partial Public Class frmLoveDays
     ''' English text is appended to whatever lblMsg already holds. Other languages open a web page
     ''' instead of frmHelp.
     ''' </summary>
-    Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         If Language = "en" Then
             frmHelp.lblUrl.Visible = False
             frmHelp.lblUrl1.Visible = True
@@ -40,6 +40,17 @@ Partial Public Class frmLoveDays
     End Sub
     
 
+
+    Private Sub frmLoveDays_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        LoadLoveHeadings()
+        If My.Settings.BirthDate = "" Then AddPluto("N") Else AddPluto("O")
+        PlutoDays = DateDiff(DateInterval.Day, Today, CDate(My.Settings.BirthDate))
+        If PlutoDays < 0 Then lblSaturnOrb.Text = "0" Else lblSaturnOrb.Text = PlutoDays
+        LoadCombos()
+        SetupDates()
+        lblName1.Text = frmTaldeRa.cboName.Text
+        lblName2.Text = frmTaldeRa.cboName2.Text
+    End Sub
 
     ''' <summary>
     ''' With "N", stores a date 122 days from today in both the registry and the settings. Otherwise
@@ -263,7 +274,7 @@ L0:
         End If
     End Sub
 
-    Private Sub lblSaturnOrb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblSaturnOrb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSaturnOrb.Click
 
         Purchase()
         ' A negative count shows as 0.
@@ -287,7 +298,7 @@ L0:
         End If
     End Sub
 
-    Private Sub lblFreeDays2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblFreeDays2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblFreeDays2.Click
         
         Purchase()
         If PlutoDays < 0 Then
@@ -358,7 +369,7 @@ L0:
         Return Count
     End Function
 
-    Private Sub chkRecommend_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkRecommend_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRecommend.CheckedChanged, chkAspects.CheckedChanged
 
         If chkRecommend.Checked Then
             Recommended = True

@@ -639,12 +639,8 @@ Partial Public Class frmLoveDays
 #End Region
 #Region "Progressions"
 
-    ''' <summary>
-    ''' This handler has no Handles clause, so it runs only if it is attached to btnReport2.Click
-    ''' with AddHandler.
-    ''' </summary>
     Private Sub btnReport2_Click(ByVal sender As System.Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) Handles btnReport2.Click
 
         ' Nothing opens while PlutoDays is 0 or GraphArr2 has an upper bound of 0. Or (unlike
         ' OrElse) evaluates both sides, so GraphArr2 must already be dimensioned even when

@@ -6,7 +6,7 @@ Partial Public Class frmLoveDays
     ''' <summary>
     ''' Every repaint recomputes all aspects and rebuilds GraphArr2 from the form's inputs.
     ''' </summary>
-    Private Sub pnlLoveDays2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pnlLoveDays2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlLoveDays2.Paint
 
         ' Sets the en-US culture so the CDate, Val and default date-to-string conversions below
         ' all use month-first order and a "." decimal separator.

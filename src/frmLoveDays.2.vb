@@ -8,7 +8,7 @@ Partial Public Class frmLoveDays
 	Public WithEvents cboYear As System.Windows.Forms.ComboBox
 	Public WithEvents cboMonth As System.Windows.Forms.ComboBox
 	
-	Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
 		Dim intsaveDay As Integer
 		Dim intsaveMonth As Integer
 		Dim intsaveYear As Integer

@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class frmLoveDays
 	Inherits System.Windows.Forms.Form
 
-	Private Sub btnNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub btnNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnNext.Click
         ' CDate and CStr below parse and format the date strings with this thread culture, so it
         ' fixes month-first order for strDateFrom and strDateTo.
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US", False) ' use dates MM/dd/yy
@@ -44,7 +44,7 @@ ErrHandler:
         Resume ExitHere
     End Sub
 	
-	Private Sub btnPrevious_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub btnPrevious_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnPrevious.Click
 		dtDateFrom = DateAdd(Microsoft.VisualBasic.DateInterval.Month, -2, CDate(strDateFrom))
 		dtDateTo = DateAdd(Microsoft.VisualBasic.DateInterval.Month, -2, dtDateTo)
 		strDateFrom = CStr(dtDateFrom)
@@ -56,11 +56,11 @@ ErrHandler:
 		Refresh()
 	End Sub
 
-    Private Sub btnClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnClose.Click
 		Me.Close()
 	End Sub
 
-	Private Sub btnPrint_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs)
+	Private Sub btnPrint_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles btnPrint.Click
 		Dim CanvasCopy_Renamed As System.Drawing.Bitmap
 		Dim g As System.Drawing.Graphics
         CanvasCopy_Renamed = New System.Drawing.Bitmap(1025, 500, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
@@ -86,7 +86,7 @@ ErrHandler:
         btnReport2.Visible = True
     End Sub
 
-    Private Sub btnReport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnReport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnReport.Click
         ' The report opens only when PlutoDays is nonzero and GraphArr2 has an upper bound above
         ' zero.
         If PlutoDays = 0 Or UBound(GraphArr2) = 0 Then Exit Sub

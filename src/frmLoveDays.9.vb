@@ -6,7 +6,7 @@ Imports System.Globalization
 Partial Public Class frmLoveDays
     Inherits System.Windows.Forms.Form
 
-    Private Sub pnlLoveDays_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pnlLoveDays_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlLoveDays.Paint
 
         ' This sets the culture for the whole thread, so every later CDate, Val, implicit number
         ' conversion and date-to-string on this thread uses en-US rules, not just this handler.

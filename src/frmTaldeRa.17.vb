@@ -43,8 +43,8 @@ Partial Public Class frmTaldeRa
 
         ' ReportType is assigned before frmLoveDays is built and shown.
         ReportType = "L"
-        Dim frm As New frmLoveDays
-        frm.Show()
+        mProgressionReport = False
+        frmLoveDays.Show()
     End Sub
 
     ''' <summary>
