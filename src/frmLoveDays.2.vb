@@ -24,11 +24,12 @@ Partial Public Class frmLoveDays
 		SetupDates()
 
 		' The checks below read strDateFrom, so they follow SetupDates. A start later than the
-		' stored BirthDate setting sets Saturn, offers Purchase and closes the form.
+		' stored BirthDate setting sets Saturn, closes the form and offers Purchase; closing first
+		' keeps the form from repainting, and so offering Purchase again, behind the dialog.
 		If CDate(strDateFrom) > CDate(My.Settings.BirthDate) Then
 			Saturn = 1
-			Purchase()
 			Me.Close()
+			Purchase()
 			Exit Sub
 		End If
 		' Start plus two months is compared with the stored date plus four. For example, stored
