@@ -69,7 +69,7 @@ ErrHandler:
         ' show them again.
         btnReport.Visible = False
         btnReport2.Visible = False
-        g.CopyFromScreen(Me.Location.X + 50, Me.Location.Y + 30, 0, 0, System.Windows.Forms.Screen.PrimaryScreen.Bounds.Size, System.Drawing.CopyPixelOperation.SourceCopy)
+        g.CopyFromScreen(Me.Location.X + 50, Me.Location.Y + 30, 0, 0, CanvasCopy_Renamed.Size, System.Drawing.CopyPixelOperation.SourceCopy)
         'process the save file code from here
         Dim dlgSaveFile As New SaveFileDialog
         dlgSaveFile.Filter = "gif files (*.gif)|*.gif"
