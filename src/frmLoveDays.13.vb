@@ -91,7 +91,7 @@ Partial Public Class frmLoveDays
                 AccurateTime2 = False
             End If
 
-            GetstrBirthDates()
+            My.Forms.frmTaldeRa.GetstrBirthDates(2)
 
             'Set Birth time flags.
             If My.Forms.frmTaldeRa.cboAccuracy2.SelectedIndex = 6 Then

@@ -75,13 +75,13 @@ Partial Public Class frmLoveDays
         ' The table pads a one-digit month with a space, so a leading zero is replaced to let the
         ' 8-character key match.
         If Mid(X, 1, 1) = "0" Then X = " " & Mid(X, 2)
-        ' Years starting with 0 or 1 are blanked and later read as 2000s, and any other leading
-        ' digit means 1900s. "01/15/05" becomes " 1/15/ 5" and opens 2005.N, while "07/04/65"
-        ' opens 1965.N.
-        If Mid(X, 7, 1) = "0" Or Mid(X, 7, 1) = "1" Then
+        ' A tens digit of 0 is blanked as in the table. Years 00-19 are read as 2000s, and any other
+        ' leading digit means 1900s. "01/15/05" becomes " 1/15/ 5" and opens 2005.N, " 1/ 5/15"
+        ' opens 2015.N, while "07/04/65" opens 1965.N.
+        If Mid(X, 7, 1) = "0" Then
             X = Mid(X, 1, 6) & " " & Mid(X, 8)
         End If
-        If Mid(X, 7, 1) = " " Or Mid(X, 7, 1) = "0" Then Y = "20" Else Y = "19"
+        If Mid(X, 7, 1) = " " Or Mid(X, 7, 1) = "0" Or Mid(X, 7, 1) = "1" Then Y = "20" Else Y = "19"
         If Mid(X, 7, 1) = " " Then
             FileStr = New System.IO.StreamReader(My.Application.Info.DirectoryPath & "\ephemeris\" & Y & "0" & Mid(X, 8, 1) & ".N")
         Else
