@@ -10,6 +10,9 @@ Public Class LoveDaysTests
     ''' <summary>On the program's thread: the sample pair, the trial ending in endDays days (none: a new trial starts), Love Days clicked.</summary>
     Private Shared Function Open(Optional ByVal endDays As Integer? = Nothing) As frmLoveDays
         Dim main = AppMy.MyProject.Forms.frmTaldeRa
+        For Each open In Application.OpenForms.OfType(Of frmLoveDays)().ToList()
+            open.Close()
+        Next
         main.cboName.SelectedIndex = main.cboName.FindStringExact("Barack Obama")
         main.cboName2.SelectedIndex = main.cboName2.FindStringExact("Michelle Obama")
         AppMy.MySettings.Default.BirthDate = If(endDays.HasValue, CStr(DateAdd(DateInterval.Day, endDays.Value, Today)), "")
@@ -34,18 +37,18 @@ Public Class LoveDaysTests
         End Using
     End Function
 
-    ''' <summary>Runs act and the paints it queues; returns how often each calendar was painted.</summary>
+    ''' <summary>Runs act and the paints it queues; returns how often each calendar was painted (none if it offered Purchase).</summary>
     Private Shared Function Paints(ByVal f As frmLoveDays, ByVal act As Action) As Integer()
         Dim n(1) As Integer
         Dim p1 As PaintEventHandler = Sub() n(0) += 1
         Dim p2 As PaintEventHandler = Sub() n(1) += 1
         AddHandler f.pnlLoveDays.Paint, p1
         AddHandler f.pnlLoveDays2.Paint, p2
-        act()
+        Dim purchase = PurchaseSays(act)
         Application.DoEvents()
         RemoveHandler f.pnlLoveDays.Paint, p1
         RemoveHandler f.pnlLoveDays2.Paint, p2
-        Return n
+        Return If(purchase Is Nothing, n, {0, 0})
     End Function
 
     ''' <summary>Runs act on the program's thread, closing each frmPurchase it opens; returns what the last one said.</summary>
