@@ -6,7 +6,7 @@ Partial Public Class frmLoveDays
     ''' <summary>
     ''' Every repaint recomputes all aspects and rebuilds GraphArr2 from the form's inputs.
     ''' </summary>
-    Private Sub pnlLoveDays2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pnlLoveDays2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlLoveDays2.Paint
 
         ' Sets the en-US culture so the CDate, Val and default date-to-string conversions below
         ' all use month-first order and a "." decimal separator.
@@ -91,7 +91,7 @@ Partial Public Class frmLoveDays
                 AccurateTime2 = False
             End If
 
-            GetstrBirthDates()
+            My.Forms.frmTaldeRa.GetstrBirthDates(2)
 
             'Set Birth time flags.
             If My.Forms.frmTaldeRa.cboAccuracy2.SelectedIndex = 6 Then

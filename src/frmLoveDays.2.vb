@@ -8,7 +8,7 @@ Partial Public Class frmLoveDays
 	Public WithEvents cboYear As System.Windows.Forms.ComboBox
 	Public WithEvents cboMonth As System.Windows.Forms.ComboBox
 	
-	Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub btnOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnOK.Click
 		Dim intsaveDay As Integer
 		Dim intsaveMonth As Integer
 		Dim intsaveYear As Integer
@@ -24,11 +24,12 @@ Partial Public Class frmLoveDays
 		SetupDates()
 
 		' The checks below read strDateFrom, so they follow SetupDates. A start later than the
-		' stored BirthDate setting sets Saturn, offers Purchase and closes the form.
+		' stored BirthDate setting sets Saturn, closes the form and offers Purchase; closing first
+		' keeps the form from repainting, and so offering Purchase again, behind the dialog.
 		If CDate(strDateFrom) > CDate(My.Settings.BirthDate) Then
 			Saturn = 1
-			Purchase()
 			Me.Close()
+			Purchase()
 			Exit Sub
 		End If
 		' Start plus two months is compared with the stored date plus four. For example, stored
