@@ -8,7 +8,7 @@ Imports AppMy = TaldeRa.My
 Public Class LoveDaysTests
 
     ''' <summary>On the program's thread: the sample pair, the trial ending in endDays days (none: a new trial starts), Love Days clicked.</summary>
-    Private Shared Function Open(Optional ByVal endDays As Integer? = Nothing) As frmLoveDays
+    Friend Shared Function Open(Optional ByVal endDays As Integer? = Nothing) As frmLoveDays
         Dim main = AppMy.MyProject.Forms.frmTaldeRa
         For Each open In Application.OpenForms.OfType(Of frmLoveDays)().ToList()
             open.Close()

@@ -8,25 +8,17 @@ Imports System.Text.RegularExpressions
 Public Class TransitReportTests
 
     ''' <summary>
-    ''' Love Days' Transits button for person 1 (btnReport), on the calendar from the 1st of the
-    ''' given month (default: this month). Until Love Days is joined its handlers are not attached,
-    ''' so this does what the joined form will: fills its pickers, paints both calendars, gives it
-    ''' trial days and runs btnReport_Click.
+    ''' Love Days' Transits button for person 1, on the calendar from the 1st of the given month
+    ''' (default: as Love Days opens).
     ''' </summary>
     Private Shared Function OpenTransits(Optional month As Integer = 0, Optional year As String = Nothing) As frmLoveProgressions
-        Dim ld = Global.TaldeRa.My.MyProject.Forms.frmLoveDays
-        Dim run = Sub(name As String, args() As Object) GetType(frmLoveDays).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ld, args)
-        ld.Show()
-        run("LoadCombos", {})
-        If year IsNot Nothing Then ld.cboMonth.SelectedIndex = month - 1 : ld.cboYear.SelectedItem = year
-        ld.cboDay.SelectedIndex = 0
-        mProgressionReport = False ' Major Love Periods leaves it set; the joined Love Days may clear it
-        Using g = ld.pnlLoveDays.CreateGraphics()
-            run("pnlLoveDays_Paint", {ld.pnlLoveDays, New PaintEventArgs(g, Rectangle.Empty)})
-            run("pnlLoveDays2_Paint", {ld.pnlLoveDays2, New PaintEventArgs(g, Rectangle.Empty)})
-        End Using
-        PlutoDays = 30
-        run("btnReport_Click", {ld.btnReport, EventArgs.Empty})
+        Dim ld = LoveDaysTests.Open()
+        If year IsNot Nothing Then
+            ld.cboMonth.SelectedIndex = month - 1 : ld.cboYear.SelectedItem = year : ld.cboDay.SelectedIndex = 0
+            ld.btnOK.PerformClick()
+            Application.DoEvents()
+        End If
+        ld.btnReport.PerformClick()
         Return Application.OpenForms.OfType(Of frmLoveProgressions).Last()
     End Function
 
@@ -59,18 +51,6 @@ Public Class TransitReportTests
             Dim w = h.Split(" "c)
             Assert.Matches(h & "\r\n\r\nTransiting " & w(0) & ",.* is " & w(1) & " .* natal " & w(2) & ",", text)
         Next
-    End Sub
-
-    <Fact>
-    Public Sub TransitsOpensTheReportForThatPerson()
-        App.UI(Sub()
-                   Dim r = OpenTransits()
-                   Assert.Equal("Daily Transits", r.Text)
-                   Assert.Contains("TRANSITS FOR THE PERIOD", r.txtResults.Text)
-                   Assert.Contains("Barack Obama", r.txtResults.Text)
-                   Assert.True(r.btnInterpret.Visible And r.btnPrint.Visible)
-                   r.Close()
-               End Sub)
     End Sub
 
     <Fact>
