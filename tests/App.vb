@@ -37,6 +37,13 @@ Public Class App
         MainForm.Invoke(a)
     End Sub
 
+    ''' <summary>Closes every open form of type F; on the program's thread.</summary>
+    Public Shared Sub CloseAll(Of F As Form)()
+        For Each open As Form In Application.OpenForms.OfType(Of F)().ToList()
+            open.Close()
+        Next
+    End Sub
+
     ''' <summary>
     ''' Runs a on the program's thread; when a form of type F opens modally meanwhile, answer is
     ''' run on it, and it must close the form. Forms open before a are left alone.

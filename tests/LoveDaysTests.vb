@@ -10,9 +10,7 @@ Public Class LoveDaysTests
     ''' <summary>On the program's thread: the sample pair, the trial ending in endDays days (none: a new trial starts), Love Days clicked.</summary>
     Friend Shared Function Open(Optional ByVal endDays As Integer? = Nothing) As frmLoveDays
         Dim main = AppMy.MyProject.Forms.frmTaldeRa
-        For Each open In Application.OpenForms.OfType(Of frmLoveDays)().ToList()
-            open.Close()
-        Next
+        App.CloseAll(Of frmLoveDays)()
         main.cboName.SelectedIndex = main.cboName.FindStringExact("Barack Obama")
         main.cboName2.SelectedIndex = main.cboName2.FindStringExact("Michelle Obama")
         AppMy.MySettings.Default.BirthDate = If(endDays.HasValue, CStr(DateAdd(DateInterval.Day, endDays.Value, Today)), "")
@@ -205,6 +203,8 @@ Public Class LoveDaysTests
     <Fact>
     Public Sub LoveDaysAfterMajorLovePeriodsStillDrawsItsCalendar()
         App.UI(Sub()
+                   ' Love Days is not open meanwhile: it cannot draw while Major Love Periods is set.
+                   App.CloseAll(Of frmLoveDays)()
                    AppMy.MyProject.Forms.frmTaldeRa.btnMajor1_Click()
                    Application.OpenForms.OfType(Of frmLoveProgressions)().Single().Close()
                    Dim f = Open()

@@ -134,6 +134,7 @@ Public Class TransitReportTests
     <Fact>
     Public Sub MajorLovePeriodsShowsVenusPeriodsAndExplainShowsTheLegend()
         App.UI(Sub()
+                   App.CloseAll(Of frmLoveDays)() ' it cannot draw while Major Love Periods is set
                    Dim menu = Global.TaldeRa.My.MyProject.Forms.frmHelpMenu
                    menu.Show()
                    GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(menu.lblMajor, {EventArgs.Empty})
