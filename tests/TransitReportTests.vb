@@ -148,8 +148,8 @@ Public Class TransitReportTests
                    r.btnExplain.PerformClick()
                    Assert.Equal(body, txtBody)
                    Dim i = Application.OpenForms.OfType(Of frmInfluences).Last()
-                   Assert.Contains("Love,Money", i.txtInfluences.Text)
-                   Assert.Contains("Sextile", i.txtInfluences.Text)
+                   Assert.Contains("Love,Money", i.txtComment.Text)
+                   Assert.Contains("Sextile", i.txtComment.Text)
                    i.Close() : r.Close() : menu.Close()
                End Sub)
     End Sub
