@@ -14,7 +14,8 @@ Public Class frmMap
     End Sub
 
     Private Sub picMap_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picMap.MouseClick
-        Dim Longitude As Double = e.X / picMap.ClientSize.Width * 360 - 180
+        ' The left edge itself is 179 West 59, as the degree lists end at 179.
+        Dim Longitude As Double = Math.Max(e.X / picMap.ClientSize.Width * 360 - 180, -179.99)
         Dim Degrees As Integer = Int(Math.Abs(Longitude))
         Dim Minutes As Integer = Int((Math.Abs(Longitude) - Degrees) * 60)
         Dim EastWest As Integer = IIf(Longitude < 0, 1, 0)

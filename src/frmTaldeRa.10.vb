@@ -159,8 +159,7 @@ Partial Public Class frmTaldeRa
             End If
 
             Try
-                ' Any text other than "East" is treated as West.
-                If cboBirthEastWest.Text = "East" Then
+                If cboBirthEastWest.SelectedIndex = 0 Then
 
                     SetPercentOffCentre("East")
                     CalculateGMTBirthTime("East")
@@ -235,7 +234,7 @@ Partial Public Class frmTaldeRa
             End If
 
             Try
-                If cboBirthEastWest2.Text = "East" Then
+                If cboBirthEastWest2.SelectedIndex = 0 Then
 
                     SetPercentOffCentre2("East")
                     CalculateGMTBirthTime2("East")

@@ -84,7 +84,7 @@ Partial Public Class frmTaldeRa
         End Try
         Try
             ' In this one-line If the ":" keeps both calls inside each branch.
-            If cboBirthEastWest.Text = "East" Then SetPercentOffCentre("East") : CalculateGMTBirthTime("East") Else SetPercentOffCentre("West") : CalculateGMTBirthTime("West")
+            If cboBirthEastWest.SelectedIndex = 0 Then SetPercentOffCentre("East") : CalculateGMTBirthTime("East") Else SetPercentOffCentre("West") : CalculateGMTBirthTime("West")
         Catch ex As Exception
             DisplayError(ex)
         End Try

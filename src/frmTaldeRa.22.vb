@@ -107,7 +107,7 @@ Partial Public Class frmTaldeRa
         End Try
 
         Try
-            If cboBirthEastWest2.Text = "East" Then
+            If cboBirthEastWest2.SelectedIndex = 0 Then
                 Call SetPercentOffCentre2("East")
                 Call CalculateGMTBirthTime2("East")
             Else

@@ -179,7 +179,7 @@ Err_CalculateGMTBirthPercent2:
 		' Longitude is scaled over 180, e.g. 90 gives 50. "A" adds 25 and "E" adds 50. East
 		' results below 0 become 1, and both sides cap at 99. The West branch has no lower bound,
 		' so it can stay negative.
-		If cboCurrentEastWest.Text = "East" Then
+		If cboCurrentEastWest.SelectedIndex = 0 Then
 			sngGMTCurrentPercent = 100 * sngCurrentLongitude / 180
 			If mGamblingTime = "A" Then
 				sngGMTCurrentPercent = sngGMTCurrentPercent + 25
@@ -213,7 +213,7 @@ Err_CalculateGMTCurrentPercent:
 
 		On Error GoTo Err_CalculateGMTCurrentPercent2
 
-		If cboCurrentEastWest2.Text = "East" Then
+		If cboCurrentEastWest2.SelectedIndex = 0 Then
 			sngGMTCurrentPercent2 = 100 * sngCurrentLongitude2 / 180
 			If mGamblingTime = "A" Then
 				sngGMTCurrentPercent2 = sngGMTCurrentPercent2 + 25

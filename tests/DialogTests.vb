@@ -130,6 +130,35 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub EastLongitudesReadTheSameInAnotherLanguage()
+        Reset()
+        Dim reading = Function()
+                          Main.cboName.SelectedIndex = Main.cboName.FindStringExact("Ada East")
+                          Main.btnAspects.PerformClick()
+                          Dim positions = String.Join(" ", Text.RegularExpressions.Regex.Matches(Main.txtChart1.Text & Main.txtChart2.Text, "\d+").Cast(Of Text.RegularExpressions.Match)())
+                          Main.btnAspects.PerformClick()
+                          Return Main.lblNatalToNatal.Text & " " & Main.lblNatalToProgressed.Text & " " & positions
+                      End Function
+        Dim english As String = App.UI(Function()
+                                           Settings.Group1 &= "Ada East|12/3/1990|2:30|0|0|120E25|120E25|~"
+                                           modMideVo.ReadSettings()
+                                           Main.LoadCombos()
+                                           Main.cboName2.SelectedIndex = 0
+                                           Return reading()
+                                       End Function)
+        App.Answering(Of frmSettings)(Sub() Main.btnSettings.PerformClick(),
+                                      Sub(f)
+                                          f.cboLanguage.SelectedIndex = Array.IndexOf(frmStartup.LanguageCodes, "de")
+                                          f.btnOK.PerformClick()
+                                      End Sub)
+        App.UI(Sub()
+                   Assert.Equal(english, reading())
+                   Assert.Equal("Osten", Main.cboBirthEastWest.Text)
+               End Sub)
+        Reset()
+    End Sub
+
+    <Fact>
     Public Sub MapClickSetsTheChosenPersonsPlaceAndSaveKeepsIt()
         Reset()
         App.UI(Sub()
@@ -145,6 +174,11 @@ Public Class DialogTests
                    Main.btnSave2.PerformClick()
                    Assert.Contains("|90E00|", Settings.Group2)
                    Assert.Contains("|150W57|", Settings.Group1)
+                   ' The left edge is as far West as the lists go.
+                   Click(Main.imgEllipsesBL2)
+                   Dim edge As frmMap = Application.OpenForms.OfType(Of frmMap)().Single()
+                   Click(edge.picMap, New MouseEventArgs(MouseButtons.Left, 1, 0, 10, 0))
+                   Assert.Equal({179, 59, 1}, {Main.cboBirthLongitudeDegrees2.SelectedIndex, Main.cboBirthLongitudeMinutes2.SelectedIndex, Main.cboBirthEastWest2.SelectedIndex})
                End Sub)
         Reset()
     End Sub
