@@ -416,6 +416,7 @@ Partial Public Class frmTaldeRa
         Ln = New frmLoveProgressions
         Ln.txtResults.Text = txtHeading & txtBlock & vbCrLf + vbCrLf & txtBody
         Ln.Show()
+        mProgressionReport = False
         ' txtBody is built by appending, so these must be cleared or the next report would repeat
         ' this one.
         txtHeading = ""

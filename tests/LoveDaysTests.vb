@@ -132,6 +132,7 @@ Public Class LoveDaysTests
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".gif")
         App.UI(Sub()
                    Dim f = Open()
+                   f.Location = Point.Empty ' the copied part of the screen must lie on it
                    ' Mono's save dialog is a form of its own: type the name and press Save.
                    Dim timer As New Timer With {.Interval = 50}
                    AddHandler timer.Tick, Sub()
@@ -201,15 +202,18 @@ Public Class LoveDaysTests
     End Sub
 
     <Fact>
-    Public Sub LoveDaysAfterMajorLovePeriodsStillDrawsItsCalendar()
+    Public Sub LoveDaysOpenWhileMajorLovePeriodsRunsStillDrawsItsCalendars()
         App.UI(Sub()
-                   ' Love Days is not open meanwhile: it cannot draw while Major Love Periods is set.
-                   App.CloseAll(Of frmLoveDays)()
-                   AppMy.MyProject.Forms.frmTaldeRa.btnMajor1_Click()
-                   Application.OpenForms.OfType(Of frmLoveProgressions)().Single().Close()
                    Dim f = Open()
-                   Assert.True(Cells(f.pnlLoveDays) > 100, "person 1's calendar not drawn")
-                   f.Close()
+                   Try
+                       AppMy.MyProject.Forms.frmTaldeRa.btnMajor1_Click()
+                       Application.OpenForms.OfType(Of frmLoveProgressions)().Single().Close()
+                       f.btnNext.PerformClick()
+                       Assert.True(Cells(f.pnlLoveDays) > 100, "person 1's calendar not drawn")
+                       Assert.True(Cells(f.pnlLoveDays2) > 100, "person 2's calendar not drawn")
+                   Finally
+                       f.Close() ' with the paints it queued
+                   End Try
                End Sub)
     End Sub
 

@@ -134,7 +134,7 @@ Public Class TransitReportTests
     <Fact>
     Public Sub MajorLovePeriodsShowsVenusPeriodsAndExplainShowsTheLegend()
         App.UI(Sub()
-                   App.CloseAll(Of frmLoveDays)() ' it cannot draw while Major Love Periods is set
+                   Dim ld = LoveDaysTests.Open()
                    Dim menu = Global.TaldeRa.My.MyProject.Forms.frmHelpMenu
                    menu.Show()
                    GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(menu.lblMajor, {EventArgs.Empty})
@@ -151,6 +151,14 @@ Public Class TransitReportTests
                    Assert.Contains("Love,Money", i.txtComment.Text)
                    Assert.Contains("Sextile", i.txtComment.Text)
                    i.Close() : r.Close() : menu.Close()
+                   ' Love Days, open meanwhile, still prints the transit chart.
+                   ld.btnReport.PerformClick()
+                   r = Application.OpenForms.OfType(Of frmLoveProgressions).Last()
+                   r.btnPrint.PerformClick()
+                   Dim o = Application.OpenForms.OfType(Of frmOutput).Last()
+                   Assert.Matches("[A-Z]{2}[*TSOC][A-Z]{2}", o.RichTextBoxPrintCtrl1.Text)
+                   Assert.Contains("goodfortune.example", o.RichTextBoxPrintCtrl1.Text)
+                   o.Close() : r.Close() : ld.Close()
                End Sub)
     End Sub
 End Class
