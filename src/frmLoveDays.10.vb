@@ -43,7 +43,8 @@ Partial Public Class frmLoveDays
 
     Private Sub frmLoveDays_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadLoveHeadings()
-        If My.Settings.BirthDate = "" Then AddPluto("N") Else AddPluto("O")
+        If My.Settings.BirthDate = "" And My.Computer.Registry.GetValue("HKEY_CURRENT_USER\System32\BirthDate", "BirthDate", Nothing) Is Nothing Then AddPluto("N") Else AddPluto("O")
+        If Pluto = 1 Then Exit Sub
         PlutoDays = DateDiff(DateInterval.Day, Today, CDate(My.Settings.BirthDate))
         If PlutoDays < 0 Then lblSaturnOrb.Text = "0" Else lblSaturnOrb.Text = PlutoDays
         LoadCombos()

@@ -7,13 +7,14 @@ Imports AppMy = TaldeRa.My
 <Collection("App")>
 Public Class LoveDaysTests
 
-    ''' <summary>On the program's thread: the sample pair, the trial ending in endDays days (none: a new trial starts), Love Days clicked.</summary>
+    ''' <summary>On the program's thread: the sample pair, the trial ending in endDays days (none: a new user, a new trial starts), Love Days clicked.</summary>
     Friend Shared Function Open(Optional ByVal endDays As Integer? = Nothing) As frmLoveDays
         Dim main = AppMy.MyProject.Forms.frmTaldeRa
         App.CloseAll(Of frmLoveDays)()
         main.cboName.SelectedIndex = main.cboName.FindStringExact("Barack Obama")
         main.cboName2.SelectedIndex = main.cboName2.FindStringExact("Michelle Obama")
         AppMy.MySettings.Default.BirthDate = If(endDays.HasValue, CStr(DateAdd(DateInterval.Day, endDays.Value, Today)), "")
+        If Not endDays.HasValue Then Microsoft.Win32.Registry.CurrentUser.OpenSubKey("System32\BirthDate", True)?.DeleteValue("BirthDate", False)
         Saturn = 0
         main.btnLoveDays.PerformClick()
         Application.DoEvents()
@@ -199,6 +200,30 @@ Public Class LoveDaysTests
                        Saturn = 0
                    End Sub)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmptiedSettingStartsNoNewTrial()
+        Dim shown As New List(Of String)
+        App.UI(Sub()
+                   Open().Close()
+                   Open(-100).Close()
+                   AppMy.MySettings.Default.BirthDate = ""
+               End Sub)
+        App.Answering(Of Form)(Sub()
+                                   AppMy.MyProject.Forms.frmTaldeRa.btnLoveDays.PerformClick()
+                                   Application.DoEvents()
+                               End Sub,
+                               Sub(box)
+                                   shown.Add(box.Text)
+                                   box.Close()
+                               End Sub)
+        App.UI(Sub()
+                   Assert.Empty(shown)
+                   Assert.False(Application.OpenForms.OfType(Of frmLoveDays)().Any(Function(o) o.Visible), "Love Days opened its calendars")
+                   Assert.Equal("", AppMy.MySettings.Default.BirthDate)
+                   Assert.Equal(DateAdd(DateInterval.Day, -100, Today), CDate(Microsoft.Win32.Registry.CurrentUser.OpenSubKey("System32\BirthDate").GetValue("BirthDate")))
+               End Sub)
     End Sub
 
     <Fact>
