@@ -1,6 +1,6 @@
 ''' <summary>
-''' Modeless help window. Its callers set lblHeading, append to lblMsg, choose the link labels
-''' and call Show; closing disposes it, so the next topic starts empty.
+''' Modeless help window. Its callers set lblHeading and lblMsg, choose the link labels and call
+''' Show, so a topic opened while it is showing replaces the one before.
 ''' </summary>
 Public Class frmHelp
 

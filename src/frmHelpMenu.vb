@@ -96,9 +96,10 @@ Public Class frmHelpMenu
             .lblUrl3.Visible = False
             .lblDaylightSavings.Visible = False
             .lblHeading.Text = "How it Works"
-            ' The body is built one display line at a time with +=. Each vbCrLf ends a line, and a
-            ' double vbCrLf leaves a blank line between paragraphs.
-            .lblMsg.Text += "Planets aspecting those in other people's birthcharts are one of the main reasons why we " & vbCrLf
+            ' The body starts with a plain assignment, then is built one display line at a time
+            ' with +=. Each vbCrLf ends a line, and a double vbCrLf leaves a blank line between
+            ' paragraphs.
+            .lblMsg.Text = "Planets aspecting those in other people's birthcharts are one of the main reasons why we " & vbCrLf
             .lblMsg.Text += "find that we instantly like some people and find others less appealing. In addition, the more " & vbCrLf
             .lblMsg.Text += "good aspects we share with another person, the greater the bonds that are formed. " & vbCrLf & vbCrLf
             .lblMsg.Text += "While bad aspects can initially make another person seem more interesting, over time these " & vbCrLf
@@ -128,7 +129,7 @@ Public Class frmHelpMenu
             .lblUrl3.Visible = False
             .lblDaylightSavings.Visible = False
             .lblHeading.Text = "How to Read the Graphs"
-            .lblMsg.Text += "Your birthchart is simply a record of the positions of the planets when you were born." & vbCrLf & vbCrLf
+            .lblMsg.Text = "Your birthchart is simply a record of the positions of the planets when you were born." & vbCrLf & vbCrLf
             .lblMsg.Text += "The graph on the left is calculated by evaluating the aspects between the planets in each birthchart." & vbCrLf & vbCrLf
             .lblMsg.Text += "The graph on the right-hand side shows the aspects that are currently affecting both partners." & vbCrLf & vbCrLf
             .lblMsg.Text += "Although it is hard to define what is 'good' and 'bad', especially long-term, it is generally accepted that" & vbCrLf
@@ -158,7 +159,7 @@ Public Class frmHelpMenu
             .lblDaylightSavings.Visible = False
             ' The heading puts quotes around Rating, unlike the menu label.
             .lblHeading.Text = "The Compatibility 'Rating'"
-            .lblMsg.Text += "These are very rudimentary ratings of the nature and strengths of the aspects calculated by the program." & vbCrLf & vbCrLf
+            .lblMsg.Text = "These are very rudimentary ratings of the nature and strengths of the aspects calculated by the program." & vbCrLf & vbCrLf
             .lblMsg.Text += "The rating is not calculated by the number of good aspects, but rather the ratio of 'good' to 'bad' ones." & vbCrLf
             .lblMsg.Text += "This form of rating is very simplistic since hard aspects can often help the positive growth of a relationship." & vbCrLf & vbCrLf
             .lblMsg.Text += "Please note that the some of the important birth chart points like the Ascendant and Nodes are not included." & vbCrLf & vbCrLf
@@ -197,7 +198,7 @@ Public Class frmHelpMenu
             .lblHeading.Text = "Progressed Planets"
             ' Uses the same day-for-a-year rule as the graphs topic. For example, an aspect formed
             ' 30 days after birth is read as acting at age 30.
-            .lblMsg.Text += "Progressed planet influences work on a 'day for a year' basis from the day of your birth." & vbCrLf
+            .lblMsg.Text = "Progressed planet influences work on a 'day for a year' basis from the day of your birth." & vbCrLf
             .lblMsg.Text += "This is because a planet forming an aspect to your birth chart during the early days of your life " & vbCrLf
             .lblMsg.Text += "influences you in the same manner when you are the same number of years old. " & vbCrLf & vbCrLf
             .lblMsg.Text += "For example, if the planet Venus forms a conjunction with your Sun when you are 30 days old, " & vbCrLf
@@ -230,7 +231,7 @@ Public Class frmHelpMenu
             .lblHeading.Text = "MideVo"
             ' The trailing space and blank line after "click " are part of the wording the link
             ' label is meant to complete.
-            .lblMsg.Text += "For a free 3-month lucky day astrological report please click " & vbCrLf & vbCrLf
+            .lblMsg.Text = "For a free 3-month lucky day astrological report please click " & vbCrLf & vbCrLf
             .lblMsg.Text += "This report shows the planetary movements as they form aspects to the planets in your birth chart." & vbCrLf & vbCrLf
             .lblMsg.Text += "Luck often occurs on days when you have good aspects and a last bad aspect ends." & vbCrLf & vbCrLf
             .lblMsg.Text += "The lucky day report identifies these days for you and you can use them for all kinds of situations" & vbCrLf
