@@ -11,14 +11,14 @@ Partial Public Class frmLoveDays
         If mOrbSelection = "C" Then
             Orb = CustomOrb
         ElseIf mIncludeBias Then
-            ' Under bias, a transiting Venus only sets Orb for the natal planets listed here. For
-            ' any other natal planet, Orb keeps its previous value.
+            ' Under bias, a transiting Venus uses the orbs listed here for those natal planets, and
+            ' 1 for any other natal planet.
             If strTPlanet = "VEN" Then
                 If strNPlanet = "JUP" Or strNPlanet = "SAT" Then
                     Orb = 2.5
                 ElseIf strNPlanet = "URA" Or strNPlanet = "NEP" Or strNPlanet = "PLU" Then
                     Orb = 1.2
-                ElseIf strNPlanet = "MER" Or strNPlanet = "MAR" Then
+                Else
                     Orb = 1
                 End If
             Else
