@@ -6,7 +6,7 @@ Partial Public Class frmLoveDays
 
 
     ''' <summary>
-    ''' English text is appended to whatever lblMsg already holds. Other languages open a web page
+    ''' English text replaces whatever lblMsg already holds. Other languages open a web page
     ''' instead of frmHelp.
     ''' </summary>
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
@@ -17,7 +17,7 @@ Partial Public Class frmLoveDays
             frmHelp.lblUrl3.Visible = False
             frmHelp.lblDaylightSavings.Visible = False
             frmHelp.lblHeading.Text = "How To Read The Love Days Calendar"
-            frmHelp.lblMsg.Text = frmHelp.lblMsg.Text & "The Love Days calendar displays a two-month period for the people selected on the main TaldeRa screen." & vbNewLine & vbNewLine
+            frmHelp.lblMsg.Text = "The Love Days calendar displays a two-month period for the people selected on the main TaldeRa screen." & vbNewLine & vbNewLine
             frmHelp.lblMsg.Text = frmHelp.lblMsg.Text & "It shows those days where Mercury, Venus and Mars are either forming good aspects to the other planets" & vbNewLine
             frmHelp.lblMsg.Text = frmHelp.lblMsg.Text & "in your birthchart or are being well-aspected by other planets. " & vbNewLine & vbNewLine
             frmHelp.lblMsg.Text = frmHelp.lblMsg.Text & "Light Blue blocks involve Mercury, which enhances communications, conversations, meetings and short trips." & vbNewLine & vbNewLine
@@ -164,7 +164,7 @@ L0:
                 strDate = Today.Month
             End If
 
-            If Trim(cboDay.Text) = "31" And cboMonth.SelectedIndex = 11 Then
+            If Trim(cboDay.Text) = "31" And cboMonth.SelectedIndex = 10 Then
                 cboDay.SelectedIndex = 29
             End If
             ' An empty day ignores the month and year pickers and uses today.
@@ -328,7 +328,7 @@ L0:
 
         If Planet1 = "MA" Or Planet1 = "SA" Or Planet1 = "UR" Then
             If strAspect = "O" Or strAspect = "S" Then
-                If Planet2 = "ME" Or Planet1 = "VE" Or Planet1 = "MA" Then
+                If Planet2 = "ME" Or Planet2 = "VE" Or Planet2 = "MA" Then
                     Count = Count + 1
                 End If
             End If
