@@ -320,7 +320,7 @@ Partial Public Class frmLoveDays
                     Case "Sunday"                   ' 1
                         tmpWeek = "日曜日"
                     Case "Monday"                   ' 2
-                        tmpWeek = "月"
+                        tmpWeek = "月曜日"
                     Case "Tuesday"                  ' 3
                         tmpWeek = "火曜日"
                     Case "Wednesday"                ' 4
@@ -380,7 +380,7 @@ Partial Public Class frmLoveDays
                     Case "Wednesday"                ' 4
                         tmpWeek = "بدھ"
                     Case "Thursday"                 ' 5
-                        tmpWeek = "جمع"
+                        tmpWeek = "جمعر"
                     Case "Friday"                   ' 6
                         tmpWeek = "جمع"
                     Case "Saturday"                 ' 7
