@@ -63,7 +63,7 @@ Partial Public Class frmLoveDays
         Try
             If My.Forms.frmTaldeRa.cboBirthDay2.Text = "" _
                     Or My.Forms.frmTaldeRa.cboBirthYear2.Text = "" Then
-                MsgBox("Please first select your birth details from the combo boxes!")
+                e.Graphics.DrawString("Please first select your birth details from the combo boxes!", Me.Font, Brushes.Black, 10, 10)
                 Exit Sub
             End If
 
@@ -110,6 +110,8 @@ Partial Public Class frmLoveDays
                     If Int(CDbl(Trim(My.Forms.frmTaldeRa.cboBirthHours2.Text))) < 12 Then
                         sngBirthTime2 = sngBirthTime2 + 12
                     End If
+                ElseIf My.Forms.frmTaldeRa.cboBirthAMPM2.Text = "AM" AndAlso Int(CDbl(Trim(My.Forms.frmTaldeRa.cboBirthHours2.Text))) = 12 Then
+                    sngBirthTime2 = sngBirthTime2 - 12
                 End If
             End If
 
@@ -371,13 +373,13 @@ Partial Public Class frmLoveDays
                         FindLine()
 
                         'First check to see if Graph is already full on current day. If so, go to next line.
-                        If GraphArr2(nLine, nDay) <> "..." Then
+                        If GraphArr2(nLine, nDay) <> "....." Then
                             nLine = nLine + 1
                         End If
 
                         nfor = nDay - 1
                         If nfor > 0 Then
-                            If GraphArr2(nLine, nfor) <> "..." Then
+                            If GraphArr2(nLine, nfor) <> "....." Then
 
                                 'Check if same planets already appear on previous line with reverse aspect.
                                 If UCase(GraphArr2(nLine, nfor)) <> Strings.Left(strTPlanet, 2) & UCase(DisplayAspect) & Strings.Left(strNPlanet, 2) Then
@@ -581,13 +583,15 @@ Partial Public Class frmLoveDays
         z1a = 2
 
         Do While z1 < 8
-            ' The year comes from cboYear, not from the cell. Splitting gives month, day, year for
+            ' The year comes from the column's date, not from the cell. Splitting gives month, day, year for
             ' MMDD, or day, month, year otherwise.
-            StoreAspect = GraphArr2(intDayRow, z1) & "/" & cboYear.Text
+            StoreAspect = GraphArr2(intDayRow, z1) & "/" & dtDateFrom.AddDays(z1 - nDay).Year
 
             Dim arr2() As String = StoreAspect.Split("/"c)
 
-            If MMDD Then
+            If mProgressionReport Then
+                dteDate = dtDateFrom.AddDays(z1 - nDay)
+            ElseIf MMDD Then
                 dteDate = New DateTime(CInt(arr2(2)), CInt(arr2(0)), CInt(arr2(1)))
             Else
                 dteDate = New DateTime(CInt(arr2(2)), CInt(arr2(1)), CInt(arr2(0)))
@@ -601,7 +605,12 @@ Partial Public Class frmLoveDays
         Loop
 
         ' With Saturn = 1, only the weekday names are drawn.
-        If Saturn = 1 Then Exit Sub
+        If Saturn = 1 Then
+            bold.Dispose()
+            fntGraph.Dispose()
+            fntArialCondensed.Dispose()
+            Exit Sub
+        End If
 
         n9 = 0
         n0a = 0
@@ -839,8 +848,8 @@ Partial Public Class frmLoveDays
 
                 End If
 
-                ReDim GoodLinesArr(0)
             End If
+            ReDim GoodLinesArr(0)
 
             ' s9 is the weekday column (1 to 7) and z1a is the week row. When s9 reaches 8 it
             ' returns to 1 and the row advances, so columns 1 to 63 fill nine rows of seven cells.
@@ -878,6 +887,10 @@ Partial Public Class frmLoveDays
             End If
 
         Loop
+
+        bold.Dispose()
+        fntGraph.Dispose()
+        fntArialCondensed.Dispose()
 
     End Sub
 
