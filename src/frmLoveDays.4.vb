@@ -144,20 +144,21 @@ Private Sub GetToday()
 
     ' Data lines start "MM/", so the second character is a digit. Any line where it is not a
     ' digit is treated as a header and skipped.
-    Do Until IsNumeric(TodayTime2.Substring(1, 1)) = True
-        TodayTime2 = readglob.ReadLine
+    Do Until IsNumeric(Mid(TodayTime2, 2, 1)) = True
         If readglob.EndOfStream = True Then
             STORESTARTDATE = InputFile
             readglob.Close()
 
             ' Reaching end of file while skipping headers moves on to the file whose last year
             ' digit is one higher.
-            InputFile = Strings.Left(STORESTARTDATE, STORESTARTDATE.Length - 3) & Trim(Str(Int(CDbl(Mid(STORESTARTDATE, STORESTARTDATE.Length - 2, 1))) + 1)) & ".N"
+            InputFile = Strings.Left(STORESTARTDATE, STORESTARTDATE.Length - 6) & CStr(CInt(Mid(STORESTARTDATE, STORESTARTDATE.Length - 5, 4)) + 1) & ".N"
             readglob = New IO.StreamReader(InputFile)
 
             TodayTime2 = readglob.ReadLine
-            TodayTime2 = LineInput(1)
+            TodayTime2 = readglob.ReadLine
             Todaystr = TodayTime2.Substring(0, 8)
+        Else
+            TodayTime2 = readglob.ReadLine
         End If
     Loop
 
@@ -372,6 +373,7 @@ Err1:
         cboMonth.SelectedIndex = 9
         Resume ToEmd
     ElseIf Err.Number = 91 Then
+        MsgBox("*** Error 25  " & ErrorMessage & vbNewLine)
         End
     Else
         ' Any other error is shown and then also ends the application.
