@@ -137,8 +137,8 @@ HandleError:
 
     ''' <summary>
     ''' Shifts sngPos1 by a share of the gap to sngPos2, set by sngGMTCurrentPercent. Below 50 it
-    ''' moves away from sngPos2 by percent/100 of the gap. From 50 up it moves toward sngPos2 by
-    ''' (percent - 50)/100 of the gap. Example: sngPos1 10 and sngPos2 12 give 10 - 2 * 0.2 = 9.6 at
+    ''' moves away from sngPos2 by (50 - percent)/100 of the gap. From 50 up it moves toward sngPos2 by
+    ''' (percent - 50)/100 of the gap. Example: sngPos1 10 and sngPos2 12 give 10 - 2 * 0.3 = 9.4 at
     ''' percent 20, and 10 + 2 * 0.3 = 10.6 at percent 80.
     ''' </summary>
     Private Function GetTruePos(ByRef sngPos1 As Double, ByRef sngPos2 As Double) As Double
@@ -147,9 +147,9 @@ HandleError:
         If sngGMTCurrentPercent < 50 Then
 
             If sngPos1 > sngPos2 Then
-                GetTruePos = (sngPos1 + ((sngPos1 - sngPos2) * sngGMTCurrentPercent / 100))
+                GetTruePos = (sngPos1 + ((sngPos1 - sngPos2) * (50 - sngGMTCurrentPercent) / 100))
             Else
-                GetTruePos = (sngPos1 - ((sngPos2 - sngPos1) * sngGMTCurrentPercent / 100))
+                GetTruePos = (sngPos1 - ((sngPos2 - sngPos1) * (50 - sngGMTCurrentPercent) / 100))
             End If
         Else
             If sngPos1 > sngPos2 Then
