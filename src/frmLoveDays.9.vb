@@ -70,7 +70,7 @@ Partial Public Class frmLoveDays
             ' Without a birth day and year nothing is calculated. The function leaves before
             ' GraphArr is reallocated.
             If frmTaldeRa.cboBirthDay.Text = "" Or frmTaldeRa.cboBirthYear.Text = "" Then
-                MsgBox("Please first select your birth details from the combo boxes!")
+                e.Graphics.DrawString("Please first select your birth details from the combo boxes!", Me.Font, Brushes.Black, 10, 10)
                 Exit Sub
             End If
             intReportRows = 1
@@ -102,6 +102,8 @@ Partial Public Class frmLoveDays
                     If Int(CDbl(Trim(frmTaldeRa.cboBirthHours.Text))) < 12 Then
                         sngBirthTime = sngBirthTime + 12
                     End If
+                ElseIf frmTaldeRa.cboBirthAMPM.Text = "AM" AndAlso Int(CDbl(Trim(frmTaldeRa.cboBirthHours.Text))) = 12 Then
+                    sngBirthTime = sngBirthTime - 12
                 End If
             End If
             If frmTaldeRa.cboDaylightSavings.SelectedIndex = 1 Then
@@ -304,14 +306,14 @@ Partial Public Class frmLoveDays
                             Case Else : DisplayAspect = "?"
                         End Select
                         FindLine()
-                        If GraphArr(nLine, nDay) <> "..." Then 'nDay has begun to increase by 1 each time strange
+                        If GraphArr(nLine, nDay) <> "....." Then 'nDay has begun to increase by 1 each time strange
                             nLine += 1
                         End If
 
                         'Dont put the same info on different lines        
                         intPrevDay = nDay - 1
                         If intPrevDay > 0 Then
-                            If GraphArr(nLine, intPrevDay) <> "..." Then
+                            If GraphArr(nLine, intPrevDay) <> "....." Then
                                 If UCase(GraphArr(nLine, intPrevDay)) <> (Strings.Left(strTPlanet, 2) & UCase(DisplayAspect) & Strings.Left(strNPlanet, 2)) Then nLine += 1
                             Else
                                 intNewLine = nLine
@@ -372,6 +374,7 @@ Partial Public Class frmLoveDays
                     strD &= Space(13 - strD.Length)
                 Else : strD &= Space(4)
                 End If
+            Else : strD &= Space(13 - strD.Length)
             End If
         Else
             If strD.Length < 10 Then strD &= Space(10 - strD.Length)
@@ -419,7 +422,7 @@ Partial Public Class frmLoveDays
 
                 End If
             Catch
-                txtBlock = Space(shtCol) & strD & Space((MidPt - (strD.Length + strName.Length + strTime.Length)) / 2) & strName
+                txtBlock = Space(shtCol) & strD & Space(4) & strName
                 txtBlock &= Space(4) & " " & strTime & vbCrLf
             End Try
         Else
@@ -474,14 +477,16 @@ Partial Public Class frmLoveDays
 
         Do While c < 8
 
-            ' The label from row lngBadDayLine is split with the year from cboYear. For example,
-            ' "07/03" plus "/2024" gives 3 July 2024 in MMDD mode. Columns 1 to 7 give the weekday
-            ' headings at x = c*60+37.
-            StoreAspect = GraphArr(lngBadDayLine, c) & "/" & cboYear.Text
+            ' The label from row lngBadDayLine is split with the year of the column's date. For
+            ' example, "07/03" plus "/2024" gives 3 July 2024 in MMDD mode. Columns 1 to 7 give the
+            ' weekday headings at x = c*60+37.
+            StoreAspect = GraphArr(lngBadDayLine, c) & "/" & dtDateFrom.AddDays(c - nDay).Year
 
             Dim strSplitArr() As String = StoreAspect.Split("/"c)
             Dim dtDay As DateTime
-            If MMDD = True Then
+            If mProgressionReport Then
+                dtDay = dtDateFrom.AddDays(c - nDay)
+            ElseIf MMDD = True Then
                 dtDay = New DateTime(CInt(strSplitArr(2)), CInt(strSplitArr(0)), CInt(strSplitArr(1)))
             Else
                 dtDay = New DateTime(CInt(strSplitArr(2)), CInt(strSplitArr(1)), CInt(strSplitArr(0)))
@@ -501,6 +506,7 @@ Partial Public Class frmLoveDays
             Else
                 lblSaturnOrb.Text = PlutoDays
             End If
+            Font1.Dispose() : FontBold10.Dispose() : fontSmall.Dispose()
             Exit Sub
         End If
         Dim PastCount As Integer = 0
@@ -690,6 +696,7 @@ Partial Public Class frmLoveDays
                 End If
                 ReDim ArrAspect(0)
             End If
+            ReDim ArrAspect(0)
 
             shtCol += 1
             ' shtCol wraps from 8 back to 1, which gives 7 day columns per week row.
@@ -721,6 +728,7 @@ Partial Public Class frmLoveDays
                 intWeek += 1
             End If
         Loop
+        Font1.Dispose() : FontBold10.Dispose() : fontSmall.Dispose()
 
     End Sub
 End Class
