@@ -251,9 +251,8 @@ Partial Public Class frmLoveDays
                 Catch
                     strBirthAPM = Space(4) & strBirthAPM
                 End Try
-                ' Dividing with / gives a Double, so the two sides always differ by 0.5 and
-                ' StartCenter is lowered by one each time this runs.
-                If StartCenter / 2 <> (StartCenter - 1) / 2 Then
+                ' An odd StartCenter is lowered by one so that it becomes even.
+                If StartCenter Mod 2 <> 0 Then
                     StartCenter = StartCenter - 1
                 End If
                 Try
@@ -377,7 +376,7 @@ Partial Public Class frmLoveDays
             For TheRows = 0 To MaxRows
                 For y = 0 To MaxDays - 1
                     strOutGraph = ""
-                    If GraphArr.Length = 0 Then Exit For
+                    If GraphArr2.Length = 0 Then Exit For
 
                     Try
                         If GraphArr2(TheRows, y) <> "....." And GraphArr2(TheRows, y) <> "" Then
@@ -393,9 +392,9 @@ Partial Public Class frmLoveDays
                             Exit For
                         End If
                     Catch
-                        ' Any error ends the method before the heading and birth line are joined
-                        ' and before the footer is built.
-                        Exit Sub
+                        ' Any error skips the rest of this row, so the heading, birth line and
+                        ' footer are still built.
+                        Exit For
                     End Try
                 Next
             Next
