@@ -95,6 +95,7 @@ Partial Public Class frmTaldeRa
             sngCurrentLongitude2 = sngCurrentLongitude2 + Trim(cboCurrentLongitudeDegrees2.Text)
 
         Catch except As System.Exception
+            DisplayError(except)
         End Try
 
 
@@ -141,6 +142,8 @@ Partial Public Class frmTaldeRa
                 ' hour text throws here, outside any Try, and ends the whole run.
                 If cboBirthAMPM.Text = "PM" AndAlso Int(CDbl(Trim(cboBirthHours.Text))) < 12 Then
                     sngBirthTime = sngBirthTime + 12
+                ElseIf cboBirthAMPM.Text = "AM" AndAlso Int(CDbl(Trim(cboBirthHours.Text))) = 12 Then
+                    sngBirthTime = sngBirthTime - 12
                 End If
             End If
 
@@ -217,6 +220,8 @@ Partial Public Class frmTaldeRa
                 sngBirthTime2 = SingleTime(Trim(cboBirthHours2.Text) & ":" & Trim(cboBirthMinutes2.Text))
                 If cboBirthAMPM2.Text = "PM" AndAlso Int(CDbl(Trim(cboBirthHours2.Text))) < 12 Then
                     sngBirthTime2 = sngBirthTime2 + 12
+                ElseIf cboBirthAMPM2.Text = "AM" AndAlso Int(CDbl(Trim(cboBirthHours2.Text))) = 12 Then
+                    sngBirthTime2 = sngBirthTime2 - 12
                 End If
             End If
 
@@ -947,7 +952,7 @@ Partial Public Class frmTaldeRa
         Next
 
         If optNatalToNatal.Checked = True Then
-            txtChart2.Text = ChartDesc2 & "Natal chart: " & Chr(13) & Chr(10) & strStoreChart3
+            txtChart2.Text = ChartDesc2 & "Natal chart: " & Chr(13) & Chr(10) & strStoreChart11
             ' Three CR-LF pairs separate the column header from the aspect list.
             txtAspects.Text = " Aspect           Degrees" & Chr(13) & Chr(10) & Chr(13) & Chr(10) & Chr(13) & Chr(10) & gAspects1
         ElseIf optNatalToProgressed.Checked = True Then
