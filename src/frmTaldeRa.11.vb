@@ -155,6 +155,7 @@ Partial Public Class frmTaldeRa
 		SignClash = GetSignClash(monthb2, dayb2)
 		YearClash = GetYearClash(CInt(VB.Int(cboBirthYear.Text)), CInt(VB.Int(cboBirthYear2.Text)))
 		' NOW LOOK FOR SINGLE MODE ASPECTS
+		ReDim AspectArr(0)
 		i = 0  ' set array count
 		iNatalPos = 20
 		Do Until iNatalPos >= 187
@@ -196,10 +197,10 @@ Partial Public Class frmTaldeRa
 		Dim nuCurrentWeighting As Integer
 		line = ""  : i = 0
 
-		' The ReDim at the top leaves one empty element, so "" here means no aspect was found, and
+		' The ReDim before the main scan leaves one empty element, so "" here means no aspect was found, and
 		' line and url stay empty.
 		If AspectArr(0) <> "" Then
-			Do While i < UBound(AspectArr)
+			Do While i <= UBound(AspectArr)
 				' CInt rounds to the nearest whole number rather than truncating, so the kept
 				' fraction can be negative. Worked example: an orb of 2.40 gives 2 and 0.6 × 0.40
 				' = 0.24, shown as 2.24. An orb of 2.70 gives 3 and 0.6 × −0.30 = −0.18, shown as
