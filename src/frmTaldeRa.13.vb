@@ -49,13 +49,13 @@ Partial Public Class frmTaldeRa
         I = 1 : F = 1
         ' The date is read as day/month/year, e.g. "17/1/1964" gives day index 16, month index 0
         ' and year index 44.
-        Do Until Mid(strBirthDate, J, 1) = "/"
+        Do Until Mid(strBirthDate, J, 1) = "/" Or J > strBirthDate.Length
             J = J + 1
         Loop
         cboBirthDay.SelectedIndex = Int(CDbl(Strings.Left(strBirthDate, J - 1))) - 1
         J = J + 1
         F = J
-        Do Until Mid(strBirthDate, J, 1) = "/"
+        Do Until Mid(strBirthDate, J, 1) = "/" Or J > strBirthDate.Length
             J = J + 1
         Loop
         cboBirthMonth.SelectedIndex = Int(CDbl(Mid(strBirthDate, F, J - F))) - 1
@@ -79,7 +79,7 @@ Partial Public Class frmTaldeRa
             End If
         Else
             '	A 12:00 AM/PM time...
-            If CShort(Strings.Left(strBirthTime, 2)) > 12 Then
+            If CShort(Strings.Left(strBirthTime, 2)) >= 12 Then
                 cboBirthAMPM.SelectedIndex = 1
                 cboBirthHours.SelectedIndex = CShort(Strings.Left(strBirthTime, 2)) - 12
             Else
@@ -138,7 +138,7 @@ Partial Public Class frmTaldeRa
         Loop
 
         '	Give Current Longitude some default value if not found.
-        If I = TL.Length Then
+        If I > TL.Length Then
             cboCurrentLongitudeDegrees.SelectedIndex = 75
             cboCurrentLongitudeMinutes.SelectedIndex = 1
             cboCurrentEastWest.SelectedIndex = 1
@@ -194,13 +194,13 @@ NewFile:
 
         '	Set birthdate (or as much as possible...)
         I = 1 : F = 1
-        Do Until Mid(strBirthDate2, J, 1) = "/"
+        Do Until Mid(strBirthDate2, J, 1) = "/" Or J > strBirthDate2.Length
             J = J + 1
         Loop
         cboBirthDay2.SelectedIndex = Int(CDbl(Strings.Left(strBirthDate2, J - 1))) - 1
         J = J + 1
         F = J
-        Do Until Mid(strBirthDate2, J, 1) = "/"
+        Do Until Mid(strBirthDate2, J, 1) = "/" Or J > strBirthDate2.Length
             J = J + 1
         Loop
         cboBirthMonth2.SelectedIndex = Int(CDbl(Mid(strBirthDate2, F, J - F))) - 1
@@ -273,12 +273,13 @@ NewFile:
                 Else
                     cboCurrentEastWest2.SelectedIndex = 1
                 End If
+                Exit Do
             End If
             I = I + 1
         Loop
 
         '	Give Current Longitude some default value if not found.
-        If I = TL.Length Then
+        If I > TL.Length Then
             cboCurrentLongitudeDegrees2.SelectedIndex = 75
             cboCurrentLongitudeMinutes2.SelectedIndex = 1
             cboCurrentEastWest2.SelectedIndex = 1
