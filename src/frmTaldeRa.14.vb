@@ -216,7 +216,7 @@ Partial Public Class frmTaldeRa
 	End Sub
 	
 	Private Sub btnNew2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew2.Click
-		If cboName2.Items.Count > 75 Then
+		If cboName2.Items.Count >= 75 Then
 			MsgBox("75 names maximum! Please delete some to add new ones.")
 		Else
 			Editing = False
