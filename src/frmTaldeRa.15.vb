@@ -1404,8 +1404,8 @@ Partial Public Class frmTaldeRa
                 cboBirthMonth2.Items.Add("三月")
                 cboBirthMonth.Items.Add("四月")
                 cboBirthMonth2.Items.Add("四月")
-                cboBirthMonth.Items.Add("日")
-                cboBirthMonth2.Items.Add("日")
+                cboBirthMonth.Items.Add("五月")
+                cboBirthMonth2.Items.Add("五月")
                 cboBirthMonth.Items.Add("六月")
                 cboBirthMonth2.Items.Add("六月")
                 cboBirthMonth.Items.Add("七月")
@@ -1458,10 +1458,10 @@ Partial Public Class frmTaldeRa
                 cboBirthMonth2.Items.Add("Απρ")
                 cboBirthMonth.Items.Add("Μάι")
                 cboBirthMonth2.Items.Add("Μάι")
-                cboBirthMonth.Items.Add("Ιού")
-                cboBirthMonth2.Items.Add("Ιού")
-                cboBirthMonth.Items.Add("Ιού")
-                cboBirthMonth2.Items.Add("Ιού")
+                cboBirthMonth.Items.Add("Ιούν")
+                cboBirthMonth2.Items.Add("Ιούν")
+                cboBirthMonth.Items.Add("Ιούλ")
+                cboBirthMonth2.Items.Add("Ιούλ")
                 cboBirthMonth.Items.Add("Αύγ")
                 cboBirthMonth2.Items.Add("Αύγ")
                 cboBirthMonth.Items.Add("Σεπ")
@@ -1492,8 +1492,8 @@ Partial Public Class frmTaldeRa
                 cboBirthMonth2.Items.Add("أغس")
                 cboBirthMonth.Items.Add("سبت")
                 cboBirthMonth2.Items.Add("سبت")
-                cboBirthMonth.Items.Add("سبت")
-                cboBirthMonth2.Items.Add("سبت")
+                cboBirthMonth.Items.Add("أكت")
+                cboBirthMonth2.Items.Add("أكت")
                 cboBirthMonth.Items.Add("شري")
                 cboBirthMonth2.Items.Add("شري")
                 cboBirthMonth.Items.Add("ديس")
@@ -1709,7 +1709,8 @@ Partial Public Class frmTaldeRa
                 cboBirthYear.Items.Add(Trim(Str(1919 + i)))
                 cboBirthYear2.Items.Add(Trim(Str(1919 + i)))
             End If
-            cboProgressedYear.Items.Add(Trim(Str(1919 + i)))
+            ' A later call keeps the progressed-year list as it is, with its selection.
+            If i > cboProgressedYear.Items.Count Then cboProgressedYear.Items.Add(Trim(Str(1919 + i)))
         Next
         ' Index 40 is 1919 + 41, so both charts start at 1960.
         cboBirthYear.SelectedIndex = 40
