@@ -40,7 +40,7 @@ Partial Public Class frmTaldeRa
                 If Sign2 = "Pi" Or Sign2 = "Sc" Then n = 3
                 If Sign2 = "Ta" Or Sign2 = "Vi" Then n = 2
             Case "Aq"
-                If Sign2 = "Ge" Or Sign2 = "Ar" Then n = 3
+                If Sign2 = "Sg" Or Sign2 = "Ar" Then n = 3
                 If Sign2 = "Ge" Or Sign2 = "Li" Then n = 2
             Case "Pi"
                 If Sign2 = "Ta" Or Sign2 = "Cp" Then n = 3
@@ -75,11 +75,11 @@ Partial Public Class frmTaldeRa
                 If Sign2 = "Li" Or Sign2 = "Ar" Then n = 1
                 If Sign2 = "Cp" Then n = 2
             Case "Le"
-                If Sign2 = "Sc" Or Sign2 = "Ta" Then n = 3
-                If Sign2 = "Aq" Then n = 1
+                If Sign2 = "Sc" Or Sign2 = "Ta" Then n = 1
+                If Sign2 = "Aq" Then n = 2
             Case "Vi"
-                If Sign2 = "Sg" Or Sign2 = "Ge" Then n = 3
-                If Sign2 = "Pi" Then n = 1
+                If Sign2 = "Sg" Or Sign2 = "Ge" Then n = 1
+                If Sign2 = "Pi" Then n = 2
             Case "Li"
                 If Sign2 = "Cp" Or Sign2 = "Cn" Then n = 1
                 If Sign2 = "Ar" Then n = 2
@@ -246,7 +246,6 @@ Partial Public Class frmTaldeRa
                 cboName2.Sorted = False
         End Select
         cboName2.Items.Add(cboName.Text)
-        cboName2.Items.Add(cboName.Text)
         cboName2.SelectedIndex = cboName2.Items.Count - 1
         ' Only the selected indexes are copied, so each pair of combo boxes must hold the same
         ' items in the same order.
@@ -291,7 +290,6 @@ Partial Public Class frmTaldeRa
             Case 1
                 cboName.Sorted = False
         End Select
-        cboName.Items.Add(cboName2.Text)
         cboName.Items.Add(cboName2.Text)
         cboName.SelectedIndex = cboName.Items.Count - 1
         ' Only the selected indexes are copied, so each pair of combo boxes must hold the same
