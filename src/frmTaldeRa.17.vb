@@ -69,8 +69,8 @@ Partial Public Class frmTaldeRa
         frmHelp.lblUrl3.Visible = False
         frmHelp.lblDaylightSavings.Visible = True
         frmHelp.lblHeading.Text = "Daylight Savings"
-        ' The text is appended to lblMsg with &= rather than assigned.
-        frmHelp.lblMsg.Text &= "Please note that the longitude, time of birth and daylight savings data are not that crucial to run this software." & vbNewLine & vbNewLine
+        ' The first line is assigned to lblMsg and the following lines are appended with &=.
+        frmHelp.lblMsg.Text = "Please note that the longitude, time of birth and daylight savings data are not that crucial to run this software." & vbNewLine & vbNewLine
         frmHelp.lblMsg.Text &= "This is because only the planet positions are used to do calculations at this stage and even the faster moving" & vbNewLine
         frmHelp.lblMsg.Text &= "planets only move a relatively small distance each day.  " & vbNewLine & vbNewLine
         frmHelp.lblMsg.Text &= "In most cases, an approximation of these will give the same output as totally accurate birth data. " & vbNewLine & vbNewLine
@@ -93,7 +93,7 @@ Partial Public Class frmTaldeRa
         frmHelp.lblUrl3.Visible = False
         frmHelp.lblDaylightSavings.Visible = True
         frmHelp.lblHeading.Text = "Daylight Savings"
-        frmHelp.lblMsg.Text &= "Please note that the longitude, time of birth and daylight savings data are not that crucial to run this software." & vbNewLine & vbNewLine
+        frmHelp.lblMsg.Text = "Please note that the longitude, time of birth and daylight savings data are not that crucial to run this software." & vbNewLine & vbNewLine
         frmHelp.lblMsg.Text &= "This is because only the planet positions are used to do calculations at this stage and even the faster moving" & vbNewLine
         frmHelp.lblMsg.Text &= "planets only move a relatively small distance each day.  " & vbNewLine & vbNewLine
         frmHelp.lblMsg.Text &= "In most cases, an approximation of these will give the same output as totally accurate birth data. " & vbNewLine & vbNewLine
