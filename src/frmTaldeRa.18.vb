@@ -152,8 +152,7 @@ Partial Public Class frmTaldeRa
         '***** skip over any blank line(s) to get to 3rd number
         '***** at beginning of line to be beyond 1 SEP 2500 date
 
-        Do While Not IsNumeric(nextLine.Substring(1, 1))
-            nextLine = ephemerisReader.ReadLine()
+        Do While Not IsNumeric(Mid(nextLine, 2, 1))
 
             ' When the file runs out before a data line is found, reading moves to the next
             ' year's file so nextLine is the following day.
@@ -161,16 +160,18 @@ Partial Public Class frmTaldeRa
                 fileName = Me.InputFile
                 ephemerisReader.Close()
 
-                Me.InputFile = Strings.Left(fileName, fileName.Length - 3) & _
-                 Trim(Str(Int(CDbl(Mid(fileName, fileName.Length - 2, 1))) + 1)) & ".N"
+                Me.InputFile = Strings.Left(fileName, fileName.Length - 6) & _
+                 Trim(Str(Int(CDbl(Mid(fileName, fileName.Length - 5, 4))) + 1)) & ".N"
                 ephemerisReader = New System.IO.StreamReader(InputFile)
 
                 '***** read in first line of 2nd input file
                 nextLine = ephemerisReader.ReadLine
 
                 '***** grab today's date from 2nd input file
-                nextLine = LineInput(1)
+                nextLine = ephemerisReader.ReadLine
                 sDate = nextLine.Substring(0, 8)
+            Else
+                nextLine = ephemerisReader.ReadLine()
             End If
         Loop
         ' Each body has a 7-column field: 2-digit degree, 2-character sign and 2-digit
@@ -330,19 +331,19 @@ Partial Public Class frmTaldeRa
         strDate = ""
 
 closefile:
-        ' Reached both on normal completion and after a missing-file error, so the reader is
-        ' closed on both paths.
-        ephemerisReader.Close()
+        ' Reached on normal completion and after a missing-file or null-reference error, so
+        ' the reader is closed on each path.
+        If ephemerisReader IsNot Nothing Then ephemerisReader.Close()
         Exit Sub
 errorhandler:
         ' Error 53 (file not found) ends the routine quietly, leaving TodayArr unchanged.
         If Err.Number = 53 Then
             Resume closefile
         End If
-        ' Error 91 sets StopRun and leaves without closing the reader.
+        ' Error 91 sets StopRun and leaves after closing the reader.
         If Err.Number = 91 Then
             Me.StopRun = True
-            Exit Sub
+            Resume closefile
         End If
         ' Any other error is reported as a date-format problem, and End then terminates the
         ' whole application.
