@@ -63,18 +63,18 @@ Partial Public Class frmTaldeRa
 
         If optNatalToNatal.Checked = True Then
             ' Natal to natal has no year, which leaves the empty field "~~".
-            Process.Start("http://www.midevo.example/aspect.php?a=" & cboName.Text & "~" & cboName2.Text & "~nn~~" & gUrl1)
+            Process.Start("http://www.midevo.example/aspect.php?a=" & Uri.EscapeDataString(cboName.Text) & "~" & Uri.EscapeDataString(cboName2.Text) & "~nn~~" & gUrl1)
 
         ElseIf optNatalToProgressed.Checked = True Then
             ' The query is name1~name2~mode~year~suffix. Mode "np" is natal to progressed and "pn"
             ' is progressed to natal. For example, Ann, Bob and year Y in "np" mode give
             ' "Ann~Bob~np~Y~" followed by gUrl2.
-            Process.Start("http://www.midevo.example/aspect.php?a=" & cboName.Text & "~" & cboName2.Text & "~np~" & cboProgressedYear.Text & "~" & gUrl2)
+            Process.Start("http://www.midevo.example/aspect.php?a=" & Uri.EscapeDataString(cboName.Text) & "~" & Uri.EscapeDataString(cboName2.Text) & "~np~" & cboProgressedYear.Text & "~" & gUrl2)
 
         Else
             ' Reached whenever neither radio button is checked, so progressed to natal is the
             ' fallback mode.
-            Process.Start("http://www.midevo.example/aspect.php?a=" & cboName.Text & "~" & cboName2.Text & "~pn~" & cboProgressedYear.Text & "~" & gUrl3)
+            Process.Start("http://www.midevo.example/aspect.php?a=" & Uri.EscapeDataString(cboName.Text) & "~" & Uri.EscapeDataString(cboName2.Text) & "~pn~" & cboProgressedYear.Text & "~" & gUrl3)
 
         End If
     End Sub
@@ -229,7 +229,7 @@ Partial Public Class frmTaldeRa
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         ' The check runs before any panel is toggled, so a full list never opens the editor.
-        If cboName.Items.Count > 75 Then
+        If cboName.Items.Count >= 75 Then
             MsgBox("75 names maximum! Please delete some to add new ones.")
             Exit Sub
         End If
@@ -405,14 +405,14 @@ Partial Public Class frmTaldeRa
 
         ' Builds the same URL as the natal branch of lblDetailsHelp_Click, so the two must change
         ' together.
-        Process.Start("http://www.midevo.example/aspect.php?a=" & Me.cboName.Text & "~" & Me.cboName2.Text & "~nn~~" & gUrl1)
+        Process.Start("http://www.midevo.example/aspect.php?a=" & Uri.EscapeDataString(Me.cboName.Text) & "~" & Uri.EscapeDataString(Me.cboName2.Text) & "~nn~~" & gUrl1)
 
     End Sub
 
     Private Sub btnReportProgressed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReportProgressed.Click
 
         ' Builds the same URL as the "np" branch of lblDetailsHelp_Click.
-        Process.Start("http://www.midevo.example/aspect.php?a=" & Me.cboName.Text & "~" & Me.cboName2.Text & "~np~" & cboProgressedYear.Text & "~" & gUrl2)
+        Process.Start("http://www.midevo.example/aspect.php?a=" & Uri.EscapeDataString(Me.cboName.Text) & "~" & Uri.EscapeDataString(Me.cboName2.Text) & "~np~" & cboProgressedYear.Text & "~" & gUrl2)
 
     End Sub
 
