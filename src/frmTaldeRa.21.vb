@@ -30,8 +30,8 @@ Partial Public Class frmTaldeRa
         ' otherwise it is the action button Click coming from the Browse form.
         If cboName.Text = cboName2.Text Then ReadDefaults("")
 
-        ' Errors in this block are swallowed, so later steps run on whatever values were already
-        ' set.
+        ' Errors in this block are reported, and later steps still run on whatever values were
+        ' already set.
         Try
 
             ' 02/20/16
@@ -56,6 +56,7 @@ Partial Public Class frmTaldeRa
             End If
             ' Adds 12 only below hour 12, so 12 PM stays 12.
             If cboBirthAMPM.Text = "PM" Then If Int(CDbl(Trim(cboBirthHours.Text))) < 12 Then sngBirthTime = sngBirthTime + 12
+            If cboBirthAMPM.Text = "AM" And cboAccuracy.SelectedIndex <> 6 Then If Int(CDbl(Trim(cboBirthHours.Text))) = 12 Then sngBirthTime = sngBirthTime - 12
 
             If cboDaylightSavings.SelectedIndex = 1 Then
                 ' 06/22/13
@@ -72,6 +73,7 @@ Partial Public Class frmTaldeRa
             ' the date is moved back one day.
             If sngBirthTime < 0 Then sngBirthTime = 24 + sngBirthTime : AdjustDate("-")
         Catch ex As Exception
+            DisplayError(ex)
         End Try
         Try
             ' 02/20/16
@@ -81,6 +83,7 @@ Partial Public Class frmTaldeRa
             sngCurrentLongitude = Trim(cboCurrentLongitudeMinutes.Text) * 100 / 60 / 100
             sngCurrentLongitude = sngCurrentLongitude + Trim(cboCurrentLongitudeDegrees.Text)
         Catch ex As Exception
+            DisplayError(ex)
         End Try
         Try
             ' In this one-line If the ":" keeps both calls inside each branch.
@@ -239,18 +242,18 @@ Partial Public Class frmTaldeRa
                                 End If
                             Else
                                 With Me
-                                    If UCase(GraphArr(nLine, nDay - 1)) = Strings.Left(strTPlanet, 2) & DisplayAspect & Strings.Left(strNPlanet, 2) Then
+                                    If UCase(GraphArr(nLine, nDay - 1)) = Strings.Left(strTPlanet, 2) & UCase(DisplayAspect) & Strings.Left(strNPlanet, 2) Then
                                         nLine = nLine + 1
                                     Else
                                         ' 09/28/10 13,31
-                                        If UCase(GraphArr(nLine + 1, nDay - 1)) = Strings.Left(strTPlanet, 2) & DisplayAspect & Strings.Left(strNPlanet, 2) Then
+                                        If UCase(GraphArr(nLine + 1, nDay - 1)) = Strings.Left(strTPlanet, 2) & UCase(DisplayAspect) & Strings.Left(strNPlanet, 2) Then
                                             ' same line +1 (continue the transit aspect line 2 lines lower) and no need to move to the next line
 
                                             nLine = nLine + 1
 
                                         Else
                                             ' 10/05/10 13,32
-                                            If UCase(GraphArr(nLine + 2, nDay - 1)) = Strings.Left(strTPlanet, 2) & DisplayAspect & Strings.Left(strNPlanet, 2) Then
+                                            If UCase(GraphArr(nLine + 2, nDay - 1)) = Strings.Left(strTPlanet, 2) & UCase(DisplayAspect) & Strings.Left(strNPlanet, 2) Then
                                                 ' same line +2 (continue the transit aspect line 3 lines lower) and no need to move to the next line
 
                                                 nLine = nLine + 2
