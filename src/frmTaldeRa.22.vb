@@ -79,6 +79,10 @@ Partial Public Class frmTaldeRa
                 If Int(CDbl(Trim$(cboBirthHours2.Text))) < 12 Then
                     sngBirthTime2 = sngBirthTime2 + 12
                 End If
+            ElseIf cboBirthAMPM2.Text = "AM" And cboAccuracy2.SelectedIndex <> 6 Then
+                If Int(CDbl(Trim$(cboBirthHours2.Text))) = 12 Then
+                    sngBirthTime2 = sngBirthTime2 - 12
+                End If
             End If
 
             If cboDaylightSavings2.SelectedIndex = 1 Then
@@ -94,6 +98,7 @@ Partial Public Class frmTaldeRa
                 Call AdjustDate2("-")
             End If
         Catch ex As Exception
+            Call DisplayError(ex)
         End Try
 
         Try
@@ -104,6 +109,7 @@ Partial Public Class frmTaldeRa
             sngCurrentLongitude2 = (CDbl(Trim$(cboCurrentLongitudeMinutes2.Text)) * 100 / 60) / 100
             sngCurrentLongitude2 = sngCurrentLongitude2 + CDbl(Trim$(cboCurrentLongitudeDegrees2.Text))
         Catch ex As Exception
+            Call DisplayError(ex)
         End Try
 
         Try
@@ -264,11 +270,11 @@ L27:
                                 End If
                             Else
                                 LIN = nLine
-                                If UCase(GraphArr2(nLine, nDay - 1)) = VB.Left(strTPlanet, 2) & DisplayAspect & VB.Left(strNPlanet, 2) Then
+                                If UCase(GraphArr2(nLine, nDay - 1)) = VB.Left(strTPlanet, 2) & UCase$(DisplayAspect) & VB.Left(strNPlanet, 2) Then
                                     LIN = nLine + 1
-                                ElseIf UCase(GraphArr2(nLine + 1, nDay - 1)) = VB.Left(strTPlanet, 2) & DisplayAspect & VB.Left(strNPlanet, 2) Then
+                                ElseIf UCase(GraphArr2(nLine + 1, nDay - 1)) = VB.Left(strTPlanet, 2) & UCase$(DisplayAspect) & VB.Left(strNPlanet, 2) Then
                                     LIN = nLine + 1
-                                ElseIf UCase(GraphArr2(nLine + 2, nDay - 1)) = VB.Left(strTPlanet, 2) & DisplayAspect & VB.Left(strNPlanet, 2) Then
+                                ElseIf UCase(GraphArr2(nLine + 2, nDay - 1)) = VB.Left(strTPlanet, 2) & UCase$(DisplayAspect) & VB.Left(strNPlanet, 2) Then
                                     LIN = nLine + 2
                                 End If
                                 nLine = LIN
@@ -326,7 +332,7 @@ L27:
 
         Try
             If MMDD = True Then
-                If strDate1.Length > 12 Then
+                If strDate1.Length < 13 Then
                     strDate1 = strDate1 & Space(13 - strDate1.Length)
                 End If
             Else
