@@ -7,11 +7,11 @@ Partial Public Class frmTaldeRa
 
     Private Sub btnReportProgressed2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReportProgressed2.Click
         ' Fields are joined in a fixed order with "~" between them: first name, second name, the
-        ' literal "pn", the year, then gUrl3. The Text values go in as they stand, so a "~" inside
-        ' a name or year adds an extra field. Passing a URL to Process.Start opens it in the
-        ' default browser.
+        ' literal "pn", the year, then gUrl3. The names are escaped, but "~" is left as is, so a "~"
+        ' inside a name adds an extra field. Passing a URL to Process.Start opens it in the default
+        ' browser.
         Process.Start("http://www.starsite.example/aspect.php?a=" & _
-        cboName.Text & "~" & cboName2.Text & "~pn~" & cboProgressedYear.Text & "~" & modMideVo.gUrl3)
+        System.Uri.EscapeDataString(cboName.Text) & "~" & System.Uri.EscapeDataString(cboName2.Text) & "~pn~" & cboProgressedYear.Text & "~" & modMideVo.gUrl3)
 
     End Sub
 
