@@ -22,7 +22,7 @@ Partial Public Class frmTaldeRa
 			Case "Ge" : AdjustIntensity = dblIntensity * 1.5
 			Case "Cn" : AdjustIntensity = dblIntensity * 2.0
 			Case "Le" : AdjustIntensity = dblIntensity
-			Case "Vi " : AdjustIntensity = dblIntensity * 0.5
+			Case "Vi" : AdjustIntensity = dblIntensity * 0.5
 			Case "Li" : AdjustIntensity = dblIntensity * 0.8
 			Case "Sc" : AdjustIntensity = dblIntensity * 2.0
 			Case "Sg" : AdjustIntensity = dblIntensity
