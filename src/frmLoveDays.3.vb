@@ -137,13 +137,15 @@ Partial Public Class frmLoveDays
             SUN = GMTvar2(Node1, Node2, SUNDEG1, SUNDEG2, sngGMTBirthPercent2)
         End If
 
-        ' The Sun's sign is set below from Node1 or Node2 whatever happens here, so only the 30
-        ' added carries forward. When the two days differ, the Sun always takes the next day's
-        ' sign.
-        If SUN < 0 Then SUN = 30 + SUN : degSUN = ReduceSign(degSUN)
+        ' A negative blended value lies in the sign before: 30 is added and the sign is ReduceSign
+        ' of the next day's code, as for the other planets. Otherwise, when the two days differ,
+        ' the Sun takes the next day's sign.
+        If SUN < 0 Then
+            SUN = 30 + SUN : degSUN = ReduceSign(Node2)
+            SUNDEG = DegTot(degSUN) + SUN
 
         '  Degree Date / from Normal day of month anytime of day
-        If Node1 = Node2 Then
+        ElseIf Node1 = Node2 Then
             degSUN = Node1
             ' DegTot of the sign code plus the degree within the sign gives the total written
             ' after the sign.

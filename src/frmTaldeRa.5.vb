@@ -164,11 +164,11 @@ Partial Public Class frmTaldeRa
         ' A negative result is moved back into the 0–30 range by adding 30, so -2.5 becomes 27.5.
         If sngPlanet1 < 0 Then
             sngPlanet1 = 30 + sngPlanet1
-            strHold0 = ReduceSign(strHold0)
-        End If
+            strHold0 = ReduceSign(strHold2)
+            sngP = DegTot(strHold0) + sngPlanet1
         ' The total uses the second row's sign when the sign changes between the two rows. The
         ' sign written to the record and the chart text is always the first row's (strPosition).
-        If strHold1 = strHold2 Then
+        ElseIf strHold1 = strHold2 Then
             strHold0 = strHold1
             sngP = DegTot(strHold0) + sngPlanet1
         Else
