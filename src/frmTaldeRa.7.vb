@@ -211,7 +211,7 @@ Partial Public Class frmTaldeRa
             End If
         ElseIf DegreeDiff >= (360 - Orb) Or DegreeDiff < Orb Then
             If SettingsArr(2) = 1 Then
-                If DegreeDiff < 360 Then
+                If DegreeDiff >= (360 - Orb) Then
                     OffExact = 360 - DegreeDiff
                 Else
                     OffExact = DegreeDiff
@@ -650,9 +650,10 @@ ErrorHandler:
             FindBest = "L"
             OK()
             FindBest = ""
-        Catch
-            ' If OK throws, Load ends here and the form keeps Opacity 0.
-            Exit Sub
+        Catch ex As Exception
+            ' If OK throws, the error is shown and the form is still made visible below.
+            FindBest = ""
+            DisplayError(ex)
         End Try
         Me.Show()
         Me.Refresh()
