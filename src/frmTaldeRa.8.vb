@@ -49,7 +49,7 @@ Partial Public Class frmTaldeRa
         Dim datearr() As String = DisplayDate.Split("/")
         Dim strYear, strMonth, strDate, strDateReturn As String
         ' The probe string starts with "7" or "07" when month comes first, and with "99" or "1999"
-        ' when year comes first. Any other start is handled like month-first.
+        ' when year comes first. Any other start is handled as day-first.
         strDateReturn = CStr(CDate("1 Jul 1999"))
         If (strDateReturn.Substring(0, 1) = "7" Or strDateReturn.Substring(0, 2) = "07") Then
             ' Month comes from the first field, and the second field is kept as strYear.
@@ -60,8 +60,8 @@ Partial Public Class frmTaldeRa
             strYear = datearr(2)
             strMonth = datearr(1)
         Else
-            strYear = datearr(1)
-            strMonth = datearr(0)
+            strYear = datearr(0)
+            strMonth = datearr(1)
         End If
         ' Month numbers with or without a leading zero map to a three-letter name. Anything else
         ' yields "ERR".
@@ -104,7 +104,7 @@ Partial Public Class frmTaldeRa
 
             End If
         ElseIf (strDateReturn.Substring(0, 2) = "99" Or strDateReturn.Substring(0, 4) = "1999") Then
-            strDate = CDate(DisplayDate).Year.ToString.Substring(2, 2) & strMonth & strDate
+            strDate = CDate(DisplayDate).Year.ToString.Substring(2, 2) & strDate & strYear
         Else
             ' Takes the last two characters of the input as the year.
             strDate = strYear & strDate & " " & Microsoft.VisualBasic.Right(DisplayDate, 2)
@@ -265,10 +265,10 @@ Partial Public Class frmTaldeRa
         strBirthDate = Trim(cboBirthDay.Text) & "/" & Trim(Str(cboBirthMonth.SelectedIndex + 1)) & "/" & Trim(cboBirthYear.Text)
         If chkAdvanced.Checked Then
             If cboBirthAMPM.Text = "AM" Then
-                strBirthTime = Trim(cboBirthHours.Text) & ":" & Trim(cboBirthMinutes.Text)
+                strBirthTime = Trim(Str(Int(cboBirthHours.Text) Mod 12)) & ":" & Trim(cboBirthMinutes.Text)
             Else
-                ' PM adds 12 to the hour, so 3 and 30 give "15:30".
-                strBirthTime = Trim(Str(Int(cboBirthHours.Text) + 12)) & ":" & Trim(cboBirthMinutes.Text)
+                ' PM adds 12 to the hour, and an hour of 12 counts as 0, so 3 and 30 give "15:30".
+                strBirthTime = Trim(Str(Int(cboBirthHours.Text) Mod 12 + 12)) & ":" & Trim(cboBirthMinutes.Text)
             End If
             If InStr(strBirthTime, ":") = 0 And InStr(strBirthTime, ".") = 0 Then
                 strBirthTime += ".0"
