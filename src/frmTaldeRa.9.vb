@@ -150,10 +150,11 @@ Partial Public Class frmTaldeRa
             modMideVo.strBirthTime2 = "11:00"
         Else
             If cboBirthAMPM2.Text = "AM" Then
-                modMideVo.strBirthTime2 = Trim(cboBirthHours2.Text) & ":" & Trim(cboBirthMinutes2.Text)
+                modMideVo.strBirthTime2 = Trim(Str(Int(CDbl(cboBirthHours2.Text)) Mod 12)) & ":" & Trim(cboBirthMinutes2.Text)
             Else
-                ' PM adds 12 to the hour. For example, 3 and 45 give "15:45".
-                modMideVo.strBirthTime2 = Trim(Str(Int(CDbl(cboBirthHours2.Text)) + 12)) & ":" & Trim(cboBirthMinutes2.Text)
+                ' PM adds 12 to the hour, and an hour of 12 counts as 0. For example, 3 and 45 give
+                ' "15:45", and 12 PM gives "12:45".
+                modMideVo.strBirthTime2 = Trim(Str(Int(CDbl(cboBirthHours2.Text)) Mod 12 + 12)) & ":" & Trim(cboBirthMinutes2.Text)
             End If
 
             If InStr(modMideVo.strBirthTime2, ":") = 0 And InStr(modMideVo.strBirthTime2, ".") = 0 Then
@@ -262,7 +263,7 @@ Partial Public Class frmTaldeRa
         ' Display the exception message.
         MessageBox.Show(ex.GetType().ToString() & vbCrLf & vbCrLf _
             & ex.Message & vbCrLf & vbCrLf & ex.StackTrace, _
-            "Error", MessageBoxButtons.AbortRetryIgnore, _
+            "Error", MessageBoxButtons.OK, _
             MessageBoxIcon.Error)
 
 
