@@ -58,6 +58,9 @@ Public Class DialogTests
                    Assert.Equal({"Ada Top", "Barack Obama", "Ada Bottom"}, Main.cboName.Items.Cast(Of String)())
                    Assert.StartsWith("Ada Top|", Settings.Group1)
                    Assert.Equal("Ada Bottom", Main.cboName.Text)
+                   ' The lists are filled again after each save; the progressed years keep theirs.
+                   Assert.Equal(131, Main.cboProgressedYear.Items.Count)
+                   Assert.Equal(CStr(Now.Year), Main.cboProgressedYear.Text)
                End Sub)
         Reset()
     End Sub

@@ -26,6 +26,10 @@ Public Class HelpTests
                                               Click(topic)
                                               shown.Add(ShownAndClosed())
                                           Next
+                                          ' A topic picked while another is still showing replaces it.
+                                          Click(menu.lblReading)
+                                          Click(menu.lblHow)
+                                          shown.Add(ShownAndClosed())
                                           menu.Close()
                                       End Sub)
         Assert.StartsWith("How it Works||Planets aspecting", shown(0))
@@ -37,6 +41,7 @@ Public Class HelpTests
         Assert.StartsWith("13 Of The Worst Things A Woman Can Do When Dating|lblUrl3| ", shown(6))
         ' The second time a topic opens, its text is there once, not after the first copy.
         Assert.Equal(shown(0), shown(7))
+        Assert.Equal(shown(0), shown(8))
     End Sub
 
     <Fact>

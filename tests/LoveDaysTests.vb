@@ -97,6 +97,12 @@ Public Class LoveDaysTests
                    Dim n = Paints(f, Sub() f.btnOK.PerformClick())
                    Assert.True(n(0) > 0 And n(1) > 0, "not redrawn")
                    Assert.Equal(f.cboMonth.Text, f.lblMonth1.Text)
+                   ' 31 December is a day of its own.
+                   f.cboYear.SelectedIndex = Today.Year - 1920
+                   f.cboMonth.SelectedIndex = 11
+                   f.cboDay.SelectedIndex = 30
+                   f.btnOK.PerformClick()
+                   Assert.Equal("31", Trim(f.cboDay.Text))
                    f.Close()
                End Sub)
     End Sub
@@ -157,8 +163,11 @@ Public Class LoveDaysTests
         App.UI(Sub()
                    Dim f = Open()
                    f.btnHelp.PerformClick()
+                   f.btnHelp.PerformClick()
                    Assert.True(AppMy.MyProject.Forms.frmHelp.Visible)
-                   Assert.Contains("The Love Days calendar displays a two-month period", AppMy.MyProject.Forms.frmHelp.lblMsg.Text)
+                   ' A second click while it shows gives the text once.
+                   Assert.StartsWith("The Love Days calendar displays a two-month period", AppMy.MyProject.Forms.frmHelp.lblMsg.Text)
+                   Assert.Single(System.Text.RegularExpressions.Regex.Matches(AppMy.MyProject.Forms.frmHelp.lblMsg.Text, "The Love Days calendar"))
                    AppMy.MyProject.Forms.frmHelp.Close()
                    f.Close()
                End Sub)
