@@ -47,20 +47,20 @@ Partial Public Class frmTaldeRa
     Private Function FullDate(ByRef DisplayDate As String) As String
 
         Dim datearr() As String = DisplayDate.Split("/")
-        Dim strYear, strMonth, strDate, strDateReturn As String
+        Dim strDay, strMonth, strDate, strDateReturn As String
         ' The probe string starts with "7" or "07" when month comes first, and with "99" or "1999"
         ' when year comes first. Any other start is handled as day-first.
         strDateReturn = CStr(CDate("1 Jul 1999"))
         If (strDateReturn.Substring(0, 1) = "7" Or strDateReturn.Substring(0, 2) = "07") Then
-            ' Month comes from the first field, and the second field is kept as strYear.
-            strYear = datearr(1)
+            ' Month comes from the first field, and the second field is kept as strDay.
+            strDay = datearr(1)
             strMonth = datearr(0)
         ElseIf (strDateReturn.Substring(0, 2) = "99" Or strDateReturn.Substring(0, 4) = "1999") Then
             ' Year-first input needs three fields, otherwise the index is out of range.
-            strYear = datearr(2)
+            strDay = datearr(2)
             strMonth = datearr(1)
         Else
-            strYear = datearr(0)
+            strDay = datearr(0)
             strMonth = datearr(1)
         End If
         ' Month numbers with or without a leading zero map to a three-letter name. Anything else
@@ -98,16 +98,16 @@ Partial Public Class frmTaldeRa
             If MMDD = True Then
                 ' Substring(2, 2) takes the last two digits of a four-digit year. For example,
                 ' "7/4/1999" with MMDD set gives "JUL 4, 99". A year below 1000 throws.
-                strDate = strDate & " " & strYear & ", " & CDate(DisplayDate).Year.ToString.Substring(2, 2)
+                strDate = strDate & " " & strDay & ", " & CDate(DisplayDate).Year.ToString.Substring(2, 2)
             Else
-                strDate = strYear & " " & strDate & " " & CDate(DisplayDate).Year.ToString.Substring(2, 2)
+                strDate = strDay & " " & strDate & " " & CDate(DisplayDate).Year.ToString.Substring(2, 2)
 
             End If
         ElseIf (strDateReturn.Substring(0, 2) = "99" Or strDateReturn.Substring(0, 4) = "1999") Then
-            strDate = CDate(DisplayDate).Year.ToString.Substring(2, 2) & strDate & strYear
+            strDate = CDate(DisplayDate).Year.ToString.Substring(2, 2) & strDate & strDay
         Else
             ' Takes the last two characters of the input as the year.
-            strDate = strYear & strDate & " " & Microsoft.VisualBasic.Right(DisplayDate, 2)
+            strDate = strDay & strDate & " " & Microsoft.VisualBasic.Right(DisplayDate, 2)
 
         End If
         FullDate = strDate
