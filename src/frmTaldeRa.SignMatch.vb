@@ -53,7 +53,7 @@ Partial Public Class frmTaldeRa
 
         ' Any pair of equal codes gets 2 more. Example: "Ar" with "Ar" scores 0 + 2 = 2, while an
         ' unknown code paired with itself scores 1 + 2 = 3.
-        If Sign1 = Sign2 Then n += CDbl("2")
+        If Sign1 = Sign2 Then n += 2
         Return n
     End Function
 
