@@ -694,7 +694,6 @@ Partial Public Class frmLoveDays
                         e.Graphics.DrawImage(My.Resources.star0, shtCol * 60 + 42, intWeek * 40 + 45)
                     End If
                 End If
-                ReDim ArrAspect(0)
             End If
             ReDim ArrAspect(0)
 

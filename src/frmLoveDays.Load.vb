@@ -164,9 +164,6 @@ L0:
                 strDate = Today.Month
             End If
 
-            If Trim(cboDay.Text) = "31" And cboMonth.SelectedIndex = 10 Then
-                cboDay.SelectedIndex = 29
-            End If
             ' An empty day ignores the month and year pickers and uses today.
             If cboDay.Text = "" Then
                 strDate = Today.Date
