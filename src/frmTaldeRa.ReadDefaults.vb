@@ -17,8 +17,7 @@ Partial Public Class frmTaldeRa
         Dim TArray, BArray As Array
 
         ' Any failure below (a missing field, a non-numeric value, an index the selectors reject)
-        ' jumps to NewFile. That handler overwrites and saves both person lists, not just this
-        ' one.
+        ' jumps to NewFile. That handler drops the failing record from this list and saves it.
         On Error GoTo NewFile
 
         TArray = Split(My.Settings.Group1, "~")
@@ -37,7 +36,7 @@ Partial Public Class frmTaldeRa
         strBirthDate = BArray(1)
         strBirthTime = BArray(2)
         ' Empty accuracy or daylight fields become index 0. A non-numeric value raises an error
-        ' and resets the data.
+        ' and drops the record.
         If BArray(3) = "" Then n2 = 0 Else n2 = BArray(3)
         If BArray(4) = "" Then n3 = 0 Else n3 = BArray(4)
         TS = BArray(5)
@@ -148,10 +147,8 @@ ExitHere:
         Exit Sub
 
 NewFile:
-        ' Both lists are replaced by one sample record each and saved at once, so every other
-        ' saved person is lost.
-        My.Settings.Group1 = "Barack Obama|4/8/1961|10:00|0|0|150W57|77W10|~"
-        My.Settings.Group2 = "Michelle Obama|17/1/1964|10:00|0|0|95W11|95W11|~"
+        ' Only the record that failed is dropped and saved; every other saved person stays.
+        My.Settings.Group1 = Replace(My.Settings.Group1, TArray(i1) & "~", "")
 
         My.Settings.Save()
         MsgBox("Sorry, the default file has become corrupt. This file has been reset and is now correct. Sincere apologies.")
@@ -289,8 +286,7 @@ ExitHere:
         Exit Sub
 
 NewFile:
-        My.Settings.Group1 = "Barack Obama|4/8/1961|10:00|0|0|150W57|77W10|~"
-        My.Settings.Group2 = "Michelle Obama|17/1/1964|10:00|0|0|95W11|95W11|~"
+        My.Settings.Group2 = Replace(My.Settings.Group2, TArray(i1) & "~", "")
 
         My.Settings.Save()
         MsgBox("Sorry, the default file has become corrupt. This file has been reset and is now correct. Sincere apologies.")

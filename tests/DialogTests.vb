@@ -83,6 +83,31 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub AStoredPersonThatCannotBeReadIsDroppedAloneFromItsList()
+        Reset()
+        Dim ada As String = "Ada Top|1/2/1970|10:00|0|0|0E00|0E00|~"
+        Dim old As String = "Old Timer|1/1/1950|late|0|0|0E00|0E00|~"
+        App.UI(Sub()
+                   Settings.Group1 = old & "Barack Obama|4/8/1961|10:00|0|0|150W57|77W10|~" & ada
+                   Settings.Group2 = old & "Michelle Obama|17/1/1964|10:00|0|0|95W11|95W11|~" & ada
+                   Main.LoadCombos()
+                   Main.cboName2.SelectedIndex = 1
+               End Sub)
+        ' The time that is no number fails to read; the program says so and goes on.
+        App.Answering(Of Form)(Sub() Main.cboName.SelectedIndex = Main.cboName.FindStringExact("Old Timer"), Sub(box) box.Close())
+        App.UI(Sub()
+                   Assert.Equal("Barack Obama|4/8/1961|10:00|0|0|150W57|77W10|~" & ada, Settings.Group1)
+                   Assert.Equal(old & "Michelle Obama|17/1/1964|10:00|0|0|95W11|95W11|~" & ada, Settings.Group2)
+               End Sub)
+        App.Answering(Of Form)(Sub() Main.cboName2.SelectedIndex = Main.cboName2.FindStringExact("Old Timer"), Sub(box) box.Close())
+        App.UI(Sub()
+                   Assert.Equal("Barack Obama|4/8/1961|10:00|0|0|150W57|77W10|~" & ada, Settings.Group1)
+                   Assert.Equal("Michelle Obama|17/1/1964|10:00|0|0|95W11|95W11|~" & ada, Settings.Group2)
+               End Sub)
+        Reset()
+    End Sub
+
+    <Fact>
     Public Sub FirstStartAsksTheLanguageAndShowsIt()
         Reset()
         App.UI(Sub() Settings.Language = "")
