@@ -148,6 +148,8 @@ Partial Public Class frmTaldeRa
 		End If
 
 		natal = Mid(NatalArr, 30, 10)
+		' The Sun's sign of each chart, the two letters after its tag and degree.
+		monthb2 = Mid(NatalArr, 18, 2) : dayb2 = Mid(NatalArr2, 18, 2)
 		SignMatch = GetSignMatch(monthb2, dayb2)
 		' Both birth-year boxes must hold a number. VB.Int drops any fraction before CInt converts
 		' the value.

@@ -10,6 +10,8 @@ Public Class MainWindowTests
                    Assert.Equal("Michelle Obama", f.cboName2.Text)
                    Assert.Matches("^\d+%$", f.lblNatalToNatal.Text)
                    Assert.True(f.pnlLove.Width > 5 Or f.pnlLove2.Width > 5, "no love bar computed")
+                   ' Leo and Capricorn Suns make no sign match, and years three apart no year match.
+                   Assert.Equal("Good: 108", f.lblGood1.Text)
                End Sub)
     End Sub
 
