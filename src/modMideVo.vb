@@ -836,11 +836,6 @@ InitivalValues:
 				strBirthDate = "12"
 			End If
 
-			' A day of "31" with month text "Dec" is moved to day index 29.
-			If Trim(frmTaldeRa.cboBirthDay.Text) = "31" And frmTaldeRa.cboBirthMonth.Text = "Dec" Then
-				frmTaldeRa.cboBirthDay.SelectedIndex = 29
-			End If
-
 			strGMT = CStr(CDate("1 Jul 1999"))
 
 			Try
@@ -954,10 +949,6 @@ InitivalValues:
 				If frmTaldeRa.cboBirthDay2.SelectedIndex > 29 Then frmTaldeRa.cboBirthDay2.SelectedIndex = 29
 			ElseIf frmTaldeRa.cboBirthMonth2.SelectedIndex = 11 Then
 				strBirthDate = "12"
-			End If
-
-			If Trim(frmTaldeRa.cboBirthDay2.Text) = "31" And frmTaldeRa.cboBirthMonth2.Text = "Dec" Then
-				frmTaldeRa.cboBirthDay2.SelectedIndex = 29
 			End If
 
 			strGMT = CStr(CDate("1 Jul 1999"))

@@ -161,4 +161,21 @@ Public Class TransitReportTests
                    o.Close() : r.Close() : ld.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub MajorLovePeriodsKeepsABirthdayOn31December()
+        App.UI(Sub()
+                   Dim main = Global.TaldeRa.My.MyProject.Forms.frmTaldeRa
+                   Try
+                       main.cboBirthMonth.SelectedIndex = 11
+                       main.cboBirthDay.SelectedIndex = 30
+                       main.btnMajor1_Click()
+                       Application.OpenForms.OfType(Of frmLoveProgressions)().Last().Close()
+                       Assert.Equal("31", Trim(main.cboBirthDay.Text))
+                       Assert.Equal("12/31/1961", strDateFrom)
+                   Finally
+                       main.OK()
+                   End Try
+               End Sub)
+    End Sub
 End Class
