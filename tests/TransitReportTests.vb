@@ -120,6 +120,22 @@ Public Class TransitReportTests
     End Sub
 
     <Fact>
+    Public Sub JapaneseReportLabelsPrintAndClose()
+        App.UI(Sub()
+                   modMideVo.Language = "jp"
+                   Try
+                       Dim r = OpenTransits()
+                       Assert.Equal("印刷", r.btnPrint.Text)
+                       Assert.Equal("閉じる", r.btnCancel.Text)
+                       r.Close()
+                   Finally
+                       modMideVo.Language = "en"
+                       App.CloseAll(Of frmLoveDays)()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExplainShowsHowToReadTheTransitReport()
         App.UI(Sub()
                    Dim r = OpenTransits()
