@@ -340,15 +340,15 @@ Partial Public Class frmLoveDays
                     Case 1 : strNextMonth = "Μάρ"
                     Case 2 : strNextMonth = "Απρ"
                     Case 3 : strNextMonth = "Μάι"
-                    Case 4 : strNextMonth = "Ιού"
-                    Case 5 : strNextMonth = "Ιού"
+                    Case 4 : strNextMonth = "Ιούν"
+                    Case 5 : strNextMonth = "Ιούλ"
                     Case 6 : strNextMonth = "Αύγ"
                     Case 7 : strNextMonth = "Σεπ"
                     Case 8 : strNextMonth = "Οκτ"
                     Case 9 : strNextMonth = "Νοέ"
-                    Case 10 : strNextMonth = "Dec"
+                    Case 10 : strNextMonth = "Δεκ"
                     Case 11
-                        strNextMonth = "Δεκ"
+                        strNextMonth = "Ιαν"
                         strNextYear = CInt(cboYear.Text) + 1
                 End Select
 
@@ -363,7 +363,7 @@ Partial Public Class frmLoveDays
                     Case 5 : strNextMonth = "يول"
                     Case 6 : strNextMonth = "أغس"
                     Case 7 : strNextMonth = "سبت"
-                    Case 8 : strNextMonth = "سبت"
+                    Case 8 : strNextMonth = "أكت"
                     Case 9 : strNextMonth = "شري"
                     Case 10 : strNextMonth = "ديس"
                     Case 11
@@ -410,19 +410,19 @@ Partial Public Class frmLoveDays
 
             Case "hu"
                 Select Case intMonth
-                    Case 0 : strNextMonth = "Lut"
-                    Case 1 : strNextMonth = "Mar"
-                    Case 2 : strNextMonth = "Kwi"
-                    Case 3 : strNextMonth = "Maj"
-                    Case 4 : strNextMonth = "Cze"
-                    Case 5 : strNextMonth = "Lip"
-                    Case 6 : strNextMonth = "Sie"
-                    Case 7 : strNextMonth = "Wrz"
-                    Case 8 : strNextMonth = "Oct"
-                    Case 9 : strNextMonth = "Lis"
-                    Case 10 : strNextMonth = "Gru"
+                    Case 0 : strNextMonth = "Feb"
+                    Case 1 : strNextMonth = "Már"
+                    Case 2 : strNextMonth = "ápr"
+                    Case 3 : strNextMonth = "Máj"
+                    Case 4 : strNextMonth = "Jún"
+                    Case 5 : strNextMonth = "Júl"
+                    Case 6 : strNextMonth = "Aug"
+                    Case 7 : strNextMonth = "Sze"
+                    Case 8 : strNextMonth = "Okt"
+                    Case 9 : strNextMonth = "Nov"
+                    Case 10 : strNextMonth = "Dec"
                     Case 11
-                        strNextMonth = "Sty"
+                        strNextMonth = "Jan"
                         strNextYear = CInt(cboYear.Text) + 1
                 End Select
 

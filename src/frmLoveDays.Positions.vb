@@ -484,8 +484,8 @@ HandleError:
                 cboMonth.Items.Add(("Μάρ"))
                 cboMonth.Items.Add(("Απρ"))
                 cboMonth.Items.Add(("Μάι"))
-                cboMonth.Items.Add(("Ιού"))
-                cboMonth.Items.Add(("Ιού"))
+                cboMonth.Items.Add(("Ιούν"))
+                cboMonth.Items.Add(("Ιούλ"))
                 cboMonth.Items.Add(("Αύγ"))
                 cboMonth.Items.Add(("Σεπ"))
                 cboMonth.Items.Add(("Οκτ"))
@@ -501,7 +501,7 @@ HandleError:
                 cboMonth.Items.Add(("يول"))
                 cboMonth.Items.Add(("أغس"))
                 cboMonth.Items.Add(("سبت"))
-                cboMonth.Items.Add(("سبت"))
+                cboMonth.Items.Add(("أكت"))
                 cboMonth.Items.Add(("شري"))
                 cboMonth.Items.Add(("ديس"))
             Case "ur"
@@ -540,7 +540,7 @@ HandleError:
                 cboMonth.Items.Add(("Júl"))
                 cboMonth.Items.Add(("Aug"))
                 cboMonth.Items.Add(("Sze"))
-                cboMonth.Items.Add(("Oct"))
+                cboMonth.Items.Add(("Okt"))
                 cboMonth.Items.Add(("Nov"))
                 cboMonth.Items.Add(("Dec"))
             Case "ro"

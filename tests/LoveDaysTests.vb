@@ -108,6 +108,27 @@ Public Class LoveDaysTests
     End Sub
 
     <Fact>
+    Public Sub TheSecondCalendarIsTheNextMonthInTheChosenLanguage()
+        For Each c In {("gr", 5), ("gr", 10), ("gr", 11), ("ar", 8), ("hu", 0)}
+            App.UI(Sub()
+                       modMideVo.Language = c.Item1
+                       Try
+                           Dim f = Open()
+                           f.cboYear.SelectedIndex = Today.Year - 1920
+                           f.cboMonth.SelectedIndex = c.Item2
+                           Paints(f, Sub() f.btnOK.PerformClick())
+                           Assert.Equal(f.cboMonth.Items((c.Item2 + 1) Mod 12), f.lblMonth2.Text)
+                           Assert.NotEqual(f.lblMonth1.Text, f.lblMonth2.Text)
+                           Assert.Equal(CStr(Today.Year + (c.Item2 + 1) \ 12), f.lblYear2.Text)
+                           f.Close()
+                       Finally
+                           modMideVo.Language = "en"
+                       End Try
+                   End Sub)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub NextAndPreviousMoveTwoMonths()
         App.UI(Sub()
                    Dim f = Open()
